@@ -1,0 +1,202 @@
+Public Class SettingDisp1
+    ''' <summary>
+    ''' Also runs on Enter, so focus goes back to the text box whenever it is entered.
+    ''' </summary>
+    Private Sub SettingDisp1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load, DispSetdata.Enter
+        DispSetdata.Select()
+    End Sub
+    'OKキャンセルボタン
+    Private Sub MyBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK.Click, Cancel.Click
+        Dim a, b1 As String
+        Dim j As Integer
+        Dim ks As Short
+        Dim gbf_numeric1 As String        '数値入力のバックアップ
+        gbf_numeric1 = DispSetdata.Text
+
+        ks = -1
+        If sender Is OK Then    'OK
+            ' Any decimal point is rejected here, before the character check, so only whole
+            ' numbers reach the limit checks.
+            If DispSetdata.Text.Contains(".") Then
+                a = MsgBox(My.Resources.msg025)
+                Beep()
+                ChangeData.Text = "" : DispSetdata.Text = ""
+                DispSetdata.Focus()
+                Exit Sub
+            End If
+            b1 = DispSetdata.Text
+            ' An empty entry is refused but nothing is cleared, unlike the other rejections.
+            If b1 = "" Then
+                a = MsgBox(My.Resources.msg025)
+                Beep()
+                DispSetdata.Focus()
+                Exit Sub
+            Else
+                For j = 1 To Len(b1)
+                    Select Case Mid(b1, j, 1)
+                        Case "0"
+                        Case "1"
+                        Case "2"
+                        Case "3"
+                        Case "4"
+                        Case "5"
+                        Case "6"
+                        Case "7"
+                        Case "8"
+                        Case "9"
+                        Case "."
+                        Case "-"
+                        Case Else
+                            a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus()
+                            Exit Sub
+                    End Select
+                Next j
+                '上下限チェック
+                If Val(b1) > Hedar.High_lim Then
+                    MsgBox(My.Resources.msg025)
+                    ChangeData.Text = "" : DispSetdata.Text = ""
+                    DispSetdata.Focus()
+                    Exit Sub
+                End If
+
+                If Val(b1) < Hedar.Low_lim Then
+                    MsgBox(My.Resources.msg025)
+                    ChangeData.Text = "" : DispSetdata.Text = ""
+                    DispSetdata.Focus()
+                    Exit Sub
+                End If
+                Beep()
+
+            End If
+
+        End If
+
+        ' Cancel skips every check and closes the dialog directly.
+        Me.Close()
+
+    End Sub
+    '
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+        ChangeData.Text = "" : DispSetdata.Text = ""
+        DispSetdata.Focus()
+    End Sub
+
+    '数字キーのクリックイベント処理
+    Private Sub Number_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click
+        Dim gbf_numeric1 As String        '数値入力のバックアップ
+        Dim btn_str As String           'ボタンの名称
+        Dim number_str As String        '押されたボタンの数字
+
+        '数字キーのクリックイベント処理を記述します
+        gbf_numeric1 = ChangeData.Text
+        ' At most seven characters are built this way: a press at 6 characters makes 7, and at 7
+        ' further presses are ignored.
+        If Len(DispSetdata.Text) <= 6 Then           '最大文字数
+            btn_str = DirectCast(sender, System.Windows.Forms.Button).Name '"Number_Click"が呼ばれた原因のボタン名称を取得
+            ' The digit comes from the last character of the button's Name, for example "Button7"
+            ' gives "7" and "Button10" gives "0".
+            number_str = Microsoft.VisualBasic.Right(btn_str, 1)         '最後の1文字が押されたボタン数値の文字になる
+
+            ChangeData.Text = ChangeData.Text & number_str '押されたボタンの数値を出力指定されているテキストボックスに連結します
+        End If
+
+        ' The text box is overwritten from ChangeData, so both fields hold the same text after a
+        ' button press.
+        DispSetdata.Text = ChangeData.Text
+    End Sub
+    'キースキャン　HOMEキー    
+    Private Sub DispSetdata_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DispSetdata.KeyPress
+        Dim gbf_numeric1 As String        'テンキー入力のバックアップ
+        Dim a, b1 As String
+        Dim j As Integer
+        Dim ks As Short
+        Dim c, d As String
+
+        gbf_numeric1 = DispSetdata.Text
+        ks = -1
+
+        c = "" : d = ""
+        c = e.KeyChar             '2010/02/23
+
+        Select Case e.KeyChar
+            Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
+                'キーンの押された数値の文字になる
+                d = ChangeData.Text & c
+                ChangeData.Text = d
+
+            ' Enter runs the same checks as the OK button and closes the dialog only when every
+            ' check passes.
+            Case Chr(13)           'CR
+                If DispSetdata.Text.Contains(".") Then
+                    a = MsgBox(My.Resources.msg025)
+                    Beep()
+                    ChangeData.Text = "" : DispSetdata.Text = ""
+                    DispSetdata.Focus()
+                    Exit Sub
+                End If
+                b1 = DispSetdata.Text
+                If b1 = "" Then
+                    a = MsgBox(My.Resources.msg025)
+                    Beep()
+                    DispSetdata.Focus()
+                    Exit Sub
+                Else
+                    For j = 1 To Len(b1)
+                        Select Case Mid(b1, j, 1)             '入力値設定桁数チェック
+                            Case "0"
+                            Case "1"
+                            Case "2"
+                            Case "3"
+                            Case "4"
+                            Case "5"
+                            Case "6"
+                            Case "7"
+                            Case "8"
+                            Case "9"
+                            Case "."
+                            Case "-"
+                            Case Else
+                                a = MsgBox(My.Resources.msg025)
+                                Beep() : DispSetdata.Focus() : Exit Sub
+                        End Select
+                    Next j
+                    '上下限チェック
+                    If Val(b1) > Hedar.High_lim Then
+                        MsgBox(My.Resources.msg025)
+                        ChangeData.Text = "" : DispSetdata.Text = ""
+                        DispSetdata.Focus()
+                        Exit Sub
+                    End If
+
+                    If Val(b1) < Hedar.Low_lim Then
+                        MsgBox(My.Resources.msg025)
+                        ChangeData.Text = "" : DispSetdata.Text = ""
+                        DispSetdata.Focus()
+                        Exit Sub
+                    End If
+                    Beep()
+                    Close()
+                End If
+
+            ' KeyChar 46 is the "." character, so typing a point clears the whole entry just as
+            ' Backspace does.
+            Case Chr(8), Chr(46)            'BS、DEL
+
+                ChangeData.Text = ""
+                DispSetdata.Text = ""
+        End Select
+    End Sub
+
+    'マイナスボタン
+    Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        Dim a As String
+        ' When Hedar.Mainasu is True the minus button has no effect.
+        If Hedar.Mainasu = True Then Exit Sub
+        ' A minus is only accepted as the first character, while nothing has been entered yet.
+        If ChangeData.Text = "" Then
+            a = ChangeData.Text
+            ChangeData.Text = "-"
+            DispSetdata.Text = ChangeData.Text
+        End If
+    End Sub
+End Class
