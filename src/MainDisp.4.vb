@@ -796,7 +796,7 @@ Partial Public Class MainDisp
 
 #Region "設定ファイルの読込"
     Private Sub Menu_Load_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Menu_Load.Click
-        Dim sfile As String
+        Dim sfile As Integer
         Dim rdata As Integer
         Dim dataNo As Integer
 

@@ -1,4 +1,4 @@
-Public Class SettingDisp1
+Public Class ManualSetting
     ''' <summary>
     ''' Also runs on Enter, so focus goes back to the text box whenever it is entered.
     ''' </summary>
@@ -66,6 +66,7 @@ Public Class SettingDisp1
                     Exit Sub
                 End If
                 Beep()
+                StoreSetdata(b1)
 
             End If
 
@@ -175,6 +176,7 @@ Public Class SettingDisp1
                         Exit Sub
                     End If
                     Beep()
+                    StoreSetdata(b1)
                     Close()
                 End If
 
@@ -185,6 +187,18 @@ Public Class SettingDisp1
                 ChangeData.Text = ""
                 DispSetdata.Text = ""
         End Select
+    End Sub
+
+    ''' <summary>Stores a checked entry as SettingDisp does.</summary>
+    Private Sub StoreSetdata(ByVal b1 As String)
+        datachengeflg = True
+        setdata(SetNo) = CShort(Val(b1))
+        If onlineflg = True Then
+            CommState = DOSET
+        Else
+            datachengeflg2 = True
+            MainDisp.SelectDispItem()
+        End If
     End Sub
 
     'マイナスボタン

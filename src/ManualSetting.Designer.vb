@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class SettingDisp1
+Partial Class ManualSetting
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -19,7 +19,7 @@ Partial Class SettingDisp1
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SettingDisp1))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ManualSetting))
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button4 = New System.Windows.Forms.Button
         Me.Button5 = New System.Windows.Forms.Button
@@ -229,7 +229,7 @@ Partial Class SettingDisp1
         Me.Button11.Name = "Button11"
         Me.Button11.UseVisualStyleBackColor = True
         '
-        'SettingDisp1
+        'ManualSetting
         '
         Me.AccessibleDescription = Nothing
         Me.AccessibleName = Nothing
@@ -258,7 +258,7 @@ Partial Class SettingDisp1
         Me.Controls.Add(Me.Button1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
-        Me.Name = "SettingDisp1"
+        Me.Name = "ManualSetting"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
