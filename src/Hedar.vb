@@ -2944,7 +2944,7 @@ SetSpeed_err:
         Dim barno As Short
         cmpd = CommandNo(Com_0001)
 
-        For wk = 0 To 25
+        For wk = 0 To 28
 
             ' Each case picks the value for the current name and the name of the next item, so the
             ' write order follows this chain, not the index order. Type (Com_0010) and range
