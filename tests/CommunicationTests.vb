@@ -1,18 +1,13 @@
 ''' <summary>Hedar.Sendcomm through the communication stand-in to the controller stand-in.</summary>
 <TestFixture>
 Public Class CommunicationTests
-    Private Controller As Process
+    Inherits ProgramTest
 
     <SetUp>
     Public Sub OpenLine()
         Driver.Reset()
         Controller = StartController("COM1", "0013")
         STDComm.PortOpen()
-    End Sub
-
-    <TearDown>
-    Public Sub CloseLine()
-        StopController(Controller)
     End Sub
 
     <Test>
@@ -37,7 +32,7 @@ Public Class CommunicationTests
 
     <Test>
     Public Sub NoControllerGivesNoReply()
-        StopController(Controller)
+        StopTheController()
         STDComm.PortClose()
         Assert.IsFalse(STDComm.PortOpen())
         Assert.AreEqual("", Sendcomm(addres, subaddres, "03", "0000", "", 3))

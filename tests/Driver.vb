@@ -25,6 +25,11 @@ Module Driver
     Private Deadline As Date
     Private Finished As Boolean
     Private Program As Boolean
+    Private Total As Integer
+
+    Sub New()
+        Environment.SetEnvironmentVariable("SHINKOCOMM_PORT_BASE", CStr(PortBase))
+    End Sub
 
     ''' <summary>Runs the steps against the forms already open.</summary>
     Public Sub Play(ByVal ParamArray actions() As Object)
@@ -44,6 +49,46 @@ Module Driver
         Check()
     End Sub
 
+    ''' <summary>Starts the program without a controller: the port dialog, then the offline screen.</summary>
+    Public Sub PlayOffline(ByVal ParamArray actions() As Object)
+        PlayProgram(New Object() {
+            CType(Function() IsOpen(Of SubDisp_Com)(), Func(Of Boolean)),
+            CType(Sub() Forms.SubDisp_Com.Button2.PerformClick(), Action),
+            Answer(DialogResult.OK),
+            CType(Function() IsOpen(Of MainDisp)() AndAlso CommState = DOCONF, Func(Of Boolean)),
+            CType(Sub() Shown.Clear(), Action)}.Concat(actions).ToArray())
+    End Sub
+
+    ''' <summary>Starts the program with the controller stand-in already listening, then goes online.</summary>
+    Public Sub PlayOnline(ByVal ParamArray actions() As Object)
+        PlayProgram(New Object() {
+            CType(Function() IsOpen(Of MainDisp)() AndAlso CommState = DOCONF, Func(Of Boolean)),
+            CType(Sub() Forms.MainDisp.Cmd_ONLINE.PerformClick(), Action),
+            CType(Function() onlineflg AndAlso CommState = DOMONITOR, Func(Of Boolean))}.Concat(actions).ToArray())
+    End Sub
+
+    ''' <summary>A step that waits this long.</summary>
+    Public Function Pause(ByVal milliseconds As Integer) As Func(Of Boolean)
+        Dim until As Date = Nothing
+        Return Function()
+                   If until = Nothing Then until = Date.Now.AddMilliseconds(milliseconds)
+                   Return Date.Now >= until
+               End Function
+    End Function
+
+    ''' <summary>Presses the keypad keys of an entry dialog: digits, "." and "-".</summary>
+    Public Sub Press(ByVal dialog As Form, ByVal keys As String)
+        For Each key As Char In keys
+            Dim name As String = If(key = "."c, "Button13", If(key = "-"c, "Button11", If(key = "0"c, "Button10", "Button" & key)))
+            DirectCast(dialog.Controls(name), Button).PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>Types a key into a control, as the keyboard does.</summary>
+    Public Sub KeyPress(ByVal target As Control, ByVal key As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New KeyPressEventArgs(key)})
+    End Sub
+
     ''' <summary>Clears the program's state, as a new process would have it, and closes its forms.</summary>
     Public Sub Reset()
         If STDComm IsNot Nothing Then STDComm.PortClose()
@@ -59,10 +104,6 @@ Module Driver
             End If
         Next
         STDComm = New Shinkocomm.STDCommClass
-        Try
-            DeleteSetting(REGNAME1)
-        Catch ex As ArgumentException
-        End Try
         Shown.Clear()
     End Sub
 
@@ -90,7 +131,7 @@ Module Driver
 
     ''' <summary>Whether a visible form of this type is open.</summary>
     Public Function IsOpen(Of T As Form)() As Boolean
-        Return OpenForms().Any(Function(f) TypeOf f Is T AndAlso f.Visible)
+        Return OpenForms().Any(Function(f) f.GetType() Is GetType(T) AndAlso f.Visible)
     End Function
 
     Public Function OpenForms() As Form()
@@ -99,7 +140,6 @@ Module Driver
 
     ''' <summary>Starts the controller stand-in on a COM name's port and waits until it listens.</summary>
     Public Function StartController(ByVal ParamArray args() As String) As Process
-        Environment.SetEnvironmentVariable("SHINKOCOMM_PORT_BASE", CStr(PortBase))
         Dim info As New ProcessStartInfo("mono", """" & IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Controller.exe") & """ " & String.Join(" ", args))
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
@@ -121,11 +161,20 @@ Module Driver
         line.PortClose()
     End Sub
 
+    ''' <summary>Reads an item of the stand-in directly, as a second client on the line.</summary>
+    Public Function ReadController(ByVal item As String, Optional ByVal comName As String = "COM1") As Integer
+        Dim line As New Shinkocomm.STDCommClass With {.Port = comName}
+        line.PortOpen()
+        ReadController = CShort(Val("&H" & line.GetNData(line.RWcomm(" ", " ", " ", item, "", 1), 1)))
+        line.PortClose()
+    End Function
+
     Private Sub Start(ByVal actions() As Object, ByVal withProgram As Boolean)
         Steps.Clear()
         For Each action As Object In actions
             Steps.Enqueue(DirectCast(action, [Delegate]))
         Next
+        Total = Steps.Count
         ModalsAtStart.Clear()
         Failure = Nothing
         Finished = False
@@ -135,44 +184,71 @@ Module Driver
     End Sub
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
-        If Finished Then Exit Sub
-        ' Inside a running step, go on only once that step waits in a modal dialog of its own.
+        If Finished Then
+            ' A failed run closes whatever opens until the program's loop has ended.
+            For Each f As Form In OpenForms().Where(Function(x) x.Modal)
+                f.DialogResult = DialogResult.Cancel
+            Next
+            Hedar.Setcommflg = True
+            Exit Sub
+        End If
+        ' While a Sub step runs, go on only once it waits in a modal dialog of its own.
         If ModalsAtStart.Count > 0 AndAlso ModalCount() <= ModalsAtStart.Peek() Then Exit Sub
         Try
-            If Date.Now > Deadline Then Throw New TimeoutException("a step waited more than 30 s: " & Steps.Peek().Method.Name)
-            Do While Steps.Count > 0 AndAlso Not Finished
+            If Date.Now > Deadline Then Throw New TimeoutException("step " & (Total - Steps.Count + 1) & " of " & Total & " waited more than 30 s")
+            Do While Steps.Count > 0
                 Dim stepNow As [Delegate] = Steps.Peek()
                 If stepNow.Method.ReturnType Is GetType(Boolean) Then
                     If Not CBool(stepNow.DynamicInvoke()) Then Exit Sub
                     Steps.Dequeue()
+                    Deadline = Date.Now.AddSeconds(30)
                 Else
                     Steps.Dequeue()
-                    ModalsAtStart.Push(ModalCount())
-                    Try
-                        stepNow.DynamicInvoke()
-                    Finally
-                        ModalsAtStart.Pop()
-                    End Try
+                    Deadline = Date.Now.AddSeconds(30)
+                    RunApart(stepNow)
+                    Exit Sub
                 End If
-                Deadline = Date.Now.AddSeconds(30)
             Loop
+            If ModalsAtStart.Count = 0 Then Finish()
         Catch ex As Exception
-            Failure = If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex)
+            Fail(ex)
         End Try
-        If Steps.Count = 0 OrElse Failure IsNot Nothing Then
-            Finished = True
-            Ticker.Stop()
-            ' A failed run closes what it left open, so the steps waiting in them return.
-            If Failure IsNot Nothing Then
-                For Each f As Form In OpenForms().Where(Function(x) x.Modal)
-                    f.DialogResult = DialogResult.Cancel
-                Next
-            End If
-            ' Main's loop checks this after each pass, its splash wait when StepEnd is set.
-            If Program Then
-                Hedar.monitorEnd = True
-                Hedar.StepEnd = True
-            End If
+    End Sub
+
+    ''' <summary>
+    ''' Runs a Sub step from a timer of its own: a timer does not tick again while its handler runs,
+    ''' so Ticker goes on with the next steps while this one waits in a dialog.
+    ''' </summary>
+    Private Sub RunApart(ByVal action As [Delegate])
+        Dim once As New Timer With {.Interval = 1}
+        ModalsAtStart.Push(ModalCount())
+        AddHandler once.Tick, Sub()
+                                  once.Stop()
+                                  Try
+                                      action.DynamicInvoke()
+                                  Catch ex As Exception
+                                      Fail(ex)
+                                  Finally
+                                      ModalsAtStart.Pop()
+                                      once.Dispose()
+                                  End Try
+                                  If Steps.Count = 0 AndAlso ModalsAtStart.Count = 0 Then Finish()
+                              End Sub
+        once.Start()
+    End Sub
+
+    Private Sub Fail(ByVal ex As Exception)
+        If Failure Is Nothing Then Failure = If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex)
+        Finish()
+    End Sub
+
+    Private Sub Finish()
+        If Failure Is Nothing Then Ticker.Stop()
+        Finished = True
+        ' Main's loop checks this after each pass, its splash wait when StepEnd is set.
+        If Program Then
+            Hedar.monitorEnd = True
+            Hedar.StepEnd = True
         End If
     End Sub
 
