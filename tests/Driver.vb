@@ -124,7 +124,8 @@ Module Driver
                    Dim dialog As Form = OpenForms().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
                    If dialog Is Nothing Then Return False
                    dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                   dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                   ' Pressed from the dialog's own message loop, so that a message box it opens does not wait on this step.
+                   dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick))
                    Return True
                End Function
     End Function

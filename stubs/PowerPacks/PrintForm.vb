@@ -9,10 +9,7 @@ Public Class PrintForm
     Inherits Component
 
     Public Enum PrintOption
-        ClientAreaOnly = 1
-        FullWindow = 2
         CompatibleModeClientAreaOnly = 3
-        CompatibleModeFullWindow = 4
     End Enum
 
     Private Settings As New PrinterSettings
@@ -36,16 +33,12 @@ Public Class PrintForm
         End Set
     End Property
 
-    ''' <summary>Prints the window, or only its client area, scaled to fit one page.</summary>
+    ''' <summary>Prints the form's client area, scaled to fit one page.</summary>
     Public Sub Print(ByVal printForm As Form, ByVal printFlags As PrintOption)
-        Dim image As New Bitmap(printForm.Width, printForm.Height)
-        printForm.DrawToBitmap(image, New Rectangle(Point.Empty, printForm.Size))
-        If printFlags = PrintOption.ClientAreaOnly Or printFlags = PrintOption.CompatibleModeClientAreaOnly Then
-            Dim client As Rectangle = printForm.RectangleToScreen(printForm.ClientRectangle)
-            client.Offset(-printForm.Left, -printForm.Top)
-            client.Intersect(New Rectangle(Point.Empty, image.Size))
-            image = image.Clone(client, image.PixelFormat)
-        End If
+        Dim image As New Bitmap(printForm.ClientSize.Width, printForm.ClientSize.Height)
+        Using g As Graphics = Graphics.FromImage(image)
+            Draw(printForm, g, Point.Empty)
+        End Using
         Settings.PrintToFile = (PrintAction = PrintAction.PrintToFile)
         If Settings.PrintToFile Then Settings.PrintFileName = PrintFileName
         Using document As New PrintDocument
@@ -59,5 +52,20 @@ Public Class PrintForm
                 End Sub
             document.Print()
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Draws a control with DrawToBitmap, then its visible children over it where they stand, as
+    ''' Mono's DrawToBitmap draws the control alone.
+    ''' </summary>
+    Private Sub Draw(ByVal control As Control, ByVal g As Graphics, ByVal at As Point)
+        Using image As New Bitmap(Math.Max(control.Width, 1), Math.Max(control.Height, 1))
+            control.DrawToBitmap(image, New Rectangle(Point.Empty, control.Size))
+            g.DrawImage(image, at)
+        End Using
+        For i As Integer = control.Controls.Count - 1 To 0 Step -1
+            Dim child As Control = control.Controls(i)
+            If child.Visible Then Draw(child, g, New Point(at.X + child.Left, at.Y + child.Top))
+        Next
     End Sub
 End Class
