@@ -24,27 +24,16 @@ Module Driver
     Private Failure As Exception
     Private Deadline As Date
     Private Finished As Boolean
-    Private Program As Boolean
     Private Total As Integer
 
     Sub New()
         Environment.SetEnvironmentVariable("SHINKOCOMM_PORT_BASE", CStr(PortBase))
     End Sub
 
-    ''' <summary>Runs the steps against the forms already open.</summary>
-    Public Sub Play(ByVal ParamArray actions() As Object)
-        Start(actions, False)
-        Do Until Finished
-            Application.DoEvents()
-            Threading.Thread.Sleep(2)
-        Loop
-        Check()
-    End Sub
-
     ''' <summary>Starts the program afresh through Hedar.Main, runs the steps, then ends its loop.</summary>
     Public Sub PlayProgram(ByVal ParamArray actions() As Object)
         Reset()
-        Start(actions, True)
+        Start(actions)
         Hedar.Main()
         Check()
     End Sub
@@ -95,6 +84,7 @@ Module Driver
         For Each f As Form In OpenForms()
             f.Dispose()
         Next
+        Application.DoEvents()
         For Each field As FieldInfo In GetType(Hedar).GetFields(BindingFlags.Public Or BindingFlags.Static)
             If field.IsLiteral OrElse field.Name = "AdrNo" OrElse field.Name = "objMutex" Then Continue For
             If field.FieldType.IsArray Then
@@ -170,7 +160,7 @@ Module Driver
         line.PortClose()
     End Function
 
-    Private Sub Start(ByVal actions() As Object, ByVal withProgram As Boolean)
+    Private Sub Start(ByVal actions() As Object)
         Steps.Clear()
         For Each action As Object In actions
             Steps.Enqueue(DirectCast(action, [Delegate]))
@@ -179,7 +169,6 @@ Module Driver
         ModalsAtStart.Clear()
         Failure = Nothing
         Finished = False
-        Program = withProgram
         Deadline = Date.Now.AddSeconds(30)
         Ticker.Start()
     End Sub
@@ -247,10 +236,8 @@ Module Driver
         If Failure Is Nothing Then Ticker.Stop()
         Finished = True
         ' Main's loop checks this after each pass, its splash wait when StepEnd is set.
-        If Program Then
-            Hedar.monitorEnd = True
-            Hedar.StepEnd = True
-        End If
+        Hedar.monitorEnd = True
+        Hedar.StepEnd = True
     End Sub
 
     Private Function ModalCount() As Integer
