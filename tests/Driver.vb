@@ -175,9 +175,10 @@ Module Driver
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         If Finished Then
-            ' A failed run closes whatever opens until the program's loop has ended.
+            ' A failed run closes whatever opens until the program's loop has ended: with Retry,
+            ' since Cancel on the model or version question ends the process (End).
             For Each f As Form In OpenForms().Where(Function(x) x.Modal)
-                f.DialogResult = DialogResult.Cancel
+                f.DialogResult = DialogResult.Retry
             Next
             Hedar.Setcommflg = True
             Exit Sub

@@ -8,4 +8,4 @@ runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tool
 home=$(mktemp -d)
 trap 'rm -rf "$home"' EXIT
 xvfb-run -a -s "-screen 0 1280x1024x24" \
-    env HOME="$home" MONO_IOMAP=all MONO_HELP_VIEWER=true mono "$runner" tests/bin/Debug/net48/IXMETRA.Tests.dll --workers=0 --noresult "$@"
+    env HOME="$home" MONO_IOMAP=all MONO_HELP_VIEWER=true mono "$runner" tests/bin/Debug/net48/IXMETRA.Tests.dll --inprocess --workers=0 --noresult "$@"
