@@ -187,20 +187,19 @@ Module Driver
         If ModalsAtStart.Count > 0 AndAlso ModalCount() <= ModalsAtStart.Peek() Then Exit Sub
         Try
             If Date.Now > Deadline Then Throw New TimeoutException("step " & (Total - Steps.Count + 1) & " of " & Total & " waited more than 30 s")
-            Do While Steps.Count > 0
+            ' One step a tick, so that a dialog a step has closed is gone before the next one.
+            If Steps.Count > 0 Then
                 Dim stepNow As [Delegate] = Steps.Peek()
                 If stepNow.Method.ReturnType Is GetType(Boolean) Then
                     If Not CBool(stepNow.DynamicInvoke()) Then Exit Sub
                     Steps.Dequeue()
-                    Deadline = Date.Now.AddSeconds(30)
                 Else
                     Steps.Dequeue()
-                    Deadline = Date.Now.AddSeconds(30)
                     RunApart(stepNow)
-                    Exit Sub
                 End If
-            Loop
-            If ModalsAtStart.Count = 0 Then Finish()
+                Deadline = Date.Now.AddSeconds(30)
+            End If
+            If Steps.Count = 0 AndAlso ModalsAtStart.Count = 0 Then Finish()
         Catch ex As Exception
             Fail(ex)
         End Try

@@ -64,7 +64,7 @@ Public Class OnlineTests
                        Forms.SettingDisp.OK.PerformClick()
                    End Sub,
                    Function() CommState = DOMONITOR,
-                   Function() Forms.MainDisp.Lbls(1).Text = "1.00")
+                   Sub() Assert.AreEqual(100, setdata(Com_0001)))
     End Sub
 
     <Test>
