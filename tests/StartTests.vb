@@ -2,16 +2,17 @@
 <TestFixture>
 Public Class StartTests
     Inherits ProgramTest
+
     <Test>
     Public Sub StartReadsTheControllerAndShowsTheMainScreen()
         Controller = StartController()
         PlayProgram(Function() IsOpen(Of MainDisp)() AndAlso CommState = DOCONF,
-                        Sub()
-                            Assert.AreEqual("1.00", Forms.MainDisp.Lbls(1).Text)
-                            Assert.AreEqual("25", Forms.MainDisp.LblCH1PV.Text)
-                            Assert.AreEqual("45.2", Forms.MainDisp.LblMV.Text)
-                            Assert.AreEqual("COM1", Forms.MainDisp.Lbl_Com1.Text)
-                        End Sub)
+                    Sub()
+                        Assert.AreEqual("1.00", Forms.MainDisp.Lbls(1).Text)
+                        Assert.AreEqual("25", Forms.MainDisp.LblCH1PV.Text)
+                        Assert.AreEqual("45.2", Forms.MainDisp.LblMV.Text)
+                        Assert.AreEqual("COM1", Forms.MainDisp.Lbl_Com1.Text)
+                    End Sub)
     End Sub
 
     <Test>
