@@ -2228,7 +2228,7 @@ SetSpeed_err:
                         High_lim = 1562
                         Low_lim = -328
                     Case 4      'mode4
-                        Select Case setdata(7)
+                        Select Case setdata(19)
                             Case 0      'mode0
                                 High_lim = 212
                                 Low_lim = -148
@@ -2777,7 +2777,7 @@ SetSpeed_err:
 
             Next monsub
 
-            If SetNo = Com_0010 Or SetNo = Com_0020 Then
+            If SetNo = Com_0011 Or SetNo = Com_0021 Then
                 STDComm.TimeOut() = T_out 'initial time set
             End If
 

@@ -817,8 +817,8 @@ Partial Public Class MainDisp
                             Input(sfile, rdata)
                             ' CType raises an OverflowException for a value outside -32768 to
                             ' 32767, and Input raises an error at end of file when fewer than 40
-                            ' values are present. Both land in the Catch, and the values already
-                            ' read stay in setdata.
+                            ' values are present. Both land in the Catch, which closes the file,
+                            ' and the values already read stay in setdata.
                             setdata(dataNo) = CType(rdata, Short)
                             ' Value 39 of the file is also the option word, so loading a file
                             ' changes which items ItemDisplay1 and ItemDisplay3 show.
@@ -837,6 +837,7 @@ Partial Public Class MainDisp
                         SelectDispItem()                                  '   メインメニュー 表示制御
                     End If
                 Catch se As System.Exception
+                    FileClose(sfile)
                     MsgBox(My.Resources.msg436 & vbCrLf & My.Resources.msg438, MsgBoxStyle.Critical, My.Resources.msg014)
 
                 End Try

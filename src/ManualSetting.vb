@@ -46,6 +46,7 @@ Public Class ManualSetting
                         Case "9"
                         Case "."
                         Case "-"
+                            If j > 1 Then a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus() : Exit Sub
                         Case Else
                             a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus()
                             Exit Sub
@@ -156,6 +157,7 @@ Public Class ManualSetting
                             Case "9"
                             Case "."
                             Case "-"
+                                If j > 1 Then a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus() : Exit Sub
                             Case Else
                                 a = MsgBox(My.Resources.msg025)
                                 Beep() : DispSetdata.Focus() : Exit Sub
@@ -180,9 +182,8 @@ Public Class ManualSetting
                     Close()
                 End If
 
-            ' KeyChar 46 is the "." character, so typing a point clears the whole entry just as
-            ' Backspace does.
-            Case Chr(8), Chr(46)            'BS、DEL
+            ' Backspace and DEL (KeyChar 127) clear the whole entry.
+            Case Chr(8), Chr(127)            'BS、DEL
 
                 ChangeData.Text = ""
                 DispSetdata.Text = ""

@@ -4,12 +4,12 @@ Public Class Opening
         Beep()
         ' Saved port name, or "COM1" when none is stored.
         Port = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Port", "COM1")
-        ' Only the fourth character is read, so "COM3" gives 3.
-        PortNo = Val(Mid(Port, 4, 1))
+        ' The number after "COM" is read, so "COM3" gives 3 and "COM12" gives 12.
+        PortNo = Val(Mid(Port, 4))
         '=================================================()
     End Sub
 
-    Private Sub Opening_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub Opening_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim msg As String
         Dim ResDispMsg As New System.ComponentModel.ComponentResourceManager(GetType(Opening))
         Dim rbuf As String
@@ -24,6 +24,9 @@ Public Class Opening
             STDComm.PortClose()
             STDComm = Nothing
             End
+        Else
+            ' No keeps the opening screen, and its timer goes on to the main screen.
+            e.Cancel = True
         End If
     End Sub
 

@@ -108,8 +108,8 @@ Public Class SelectDisp
             End If
         Next I
 
-        ' setdata(SetNo) must lie between 0 and ItemNo, or no created button matches it.
-        MyRadioButtones(setdata(SetNo)).Checked = True
+        ' A setdata(SetNo) outside 0 to ItemNo, left by a type with more options, checks no button.
+        If setdata(SetNo) >= 0 And setdata(SetNo) <= ItemNo Then MyRadioButtones(setdata(SetNo)).Checked = True
         ' Kept so that OK with an unchanged choice closes without flagging a change.
         OldChkNo = setdata(SetNo)
     End Sub

@@ -85,8 +85,8 @@ Public Class SelectDisp2
             End If
         Next
     
-        ' setdata(SetNo) must lie between 0 and ItemNo; any other index finds no button to check.
-        MyRadioButtones(setdata(SetNo)).Checked = True
+        ' A setdata(SetNo) outside 0 to ItemNo, left by a type with more options, checks no button.
+        If setdata(SetNo) >= 0 And setdata(SetNo) <= ItemNo Then MyRadioButtones(setdata(SetNo)).Checked = True
         OldChkNo = setdata(SetNo)
 
     End Sub

@@ -363,17 +363,22 @@ Public Class SettingDisp
                 If strS > 0 Then
                     ' KeyPressイベントをキャンセル
                     e.Handled = True
+                Else
+                    ChangeData.Text = myKey
+                    Mainasu = True
                 End If
             Case "."c
                 If DP = False Then
                     DP = True
+                    ChangeData.Text = ChangeData.Text & myKey
                 Else
+                    e.Handled = True
                     Exit Sub
                 End If
-            ' Enter repeats the OK checks, using the names k and l the other way round. This path
-            ' only sets the change flags, and the SetNo 6 and 7 decimal recompute is done only in
-            ' MyBtn_Click.
+            ' Enter repeats the OK checks, using the names k and l the other way round. Settings 6
+            ' and 7 go through OK instead, for the mirror, limit and decimal updates it makes.
             Case ControlChars.Cr
+                If SetNo = 6 Or SetNo = 7 Then OK.PerformClick() : Exit Sub
                 '　入力値をチェックする（キー入力のENT押下）
                 If Setdecmflg = True Then
                     If (DecimalPoint <> 0) And (ManualSetFlg = False) Then

@@ -54,7 +54,7 @@ Public Class SettingTime
         End If
 
         ''時間設定値の取得と変換
-        Dim tmp1, tmp2 As Short
+        Dim tmp1, tmp2 As Double
         ' An empty box counts as zero, so "2" with the seconds box empty gives 120.
         If Text_Time1.Text = "" Then
             tmp1 = 0

@@ -48,11 +48,12 @@ Public Class SubDisp_Opset
             xx = 13
         End If
 
-        ' Setting SelectedIndex raises SelectedIndexChanged, so the handler below already rewrites
-        ' the flags and setdata while the form loads.
+        ' The handler below is detached while the loaded entry is shown, so opening the form
+        ' rewrites neither the flags nor setdata.
+        RemoveHandler CmbModel.SelectedIndexChanged, AddressOf CmbModel_SelectedIndexChanged
         CmbModel.SelectedIndex = xx
-        ' Taken after the selection above, so Cancel restores the flags as the handler left them
-        ' for the loaded index. For example, bits 16 and 32 both set come back with both cleared.
+        AddHandler CmbModel.SelectedIndexChanged, AddressOf CmbModel_SelectedIndexChanged
+        ' Cancel restores the flags as they were when the form opened.
         MonOPUSE_Old = MonOPUSE
         MonKeyuse1_Old = MonKeyuse1
     End Sub

@@ -24,7 +24,19 @@ Public Class DisplayTests
 
     <Test>
     Public Sub ModelChangeSetsTheOptionBitsOfEachEntryAndCancelRestoresThem()
-        Dim steps As New List(Of Object)
+        Dim steps As New List(Of Object) From {
+            CType(Sub() Forms.MainDisp.BtnSets(8).PerformClick(), Action),
+            CType(Function() IsOpen(Of SettingDisp)(), Func(Of Boolean)),
+            CType(Sub()
+                      Press(Forms.SettingDisp, "-100")
+                      Forms.SettingDisp.OK.PerformClick()
+                  End Sub, Action),
+            CType(Function() Not IsOpen(Of SettingDisp)(), Func(Of Boolean)),
+            CType(Sub() Forms.MainDisp.Menu_Change.PerformClick(), Action),
+            CType(Function() IsOpen(Of SubDisp_Opset)(), Func(Of Boolean)),
+            CType(Sub() Forms.SubDisp_Opset.Cmd_Btn2.PerformClick(), Action),
+            CType(Function() Not IsOpen(Of SubDisp_Opset)(), Func(Of Boolean)),
+            CType(Sub() Assert.AreEqual(-100, setdata(Com_0013)), Action)}
         For index As Integer = 0 To 13
             Dim entry As Integer = index
             steps.Add(CType(Sub() Forms.MainDisp.Menu_Change.PerformClick(), Action))

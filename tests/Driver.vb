@@ -3,8 +3,9 @@ Imports System.Reflection
 ''' <summary>
 ''' Drives the program as a user would. Steps run in turn from a timer while the program pumps its
 ''' messages (its own state loop, a dialog's or a message box's): a Sub step is done, a Function
-''' step is waited for until it gives True. A step that opens a modal dialog or message box lets the
-''' following steps run inside it, so they can fill it in and close it.
+''' step is waited for until it gives True, and an array stands for its steps. A step that opens a
+''' modal dialog or message box lets the following steps run inside it, so they can fill it in and
+''' close it.
 ''' </summary>
 Module Driver
     Public Const PortBase As Integer = 47700
@@ -63,6 +64,18 @@ Module Driver
                    If until = Nothing Then until = Date.Now.AddMilliseconds(milliseconds)
                    Return Date.Now >= until
                End Function
+    End Function
+
+    ''' <summary>The steps that open a row's list dialog (SelectDisp or SelectDisp2), choose an entry and press OK.</summary>
+    Public Function Choose(Of T As Form)(ByVal row As Integer, ByVal entry As Integer) As Object()
+        Return {CType(Sub() Forms.MainDisp.BtnSets(row).PerformClick(), Action),
+                CType(Function() IsOpen(Of T)(), Func(Of Boolean)),
+                CType(Sub()
+                          Dim dialog As Object = OpenForms().OfType(Of T)().Single()
+                          dialog.MyRadioButtones(entry).Checked = True
+                          dialog.Controls("Button1").PerformClick()
+                      End Sub, Action),
+                CType(Function() Not IsOpen(Of T)(), Func(Of Boolean))}
     End Function
 
     ''' <summary>Presses the keypad keys of an entry dialog: digits, "." and "-".</summary>
@@ -163,7 +176,13 @@ Module Driver
     Private Sub Start(ByVal actions() As Object)
         Steps.Clear()
         For Each action As Object In actions
-            Steps.Enqueue(DirectCast(action, [Delegate]))
+            If TypeOf action Is Object() Then
+                For Each inner As Object In DirectCast(action, Object())
+                    Steps.Enqueue(DirectCast(inner, [Delegate]))
+                Next
+            Else
+                Steps.Enqueue(DirectCast(action, [Delegate]))
+            End If
         Next
         Total = Steps.Count
         ModalsAtStart.Clear()

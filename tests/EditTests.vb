@@ -79,6 +79,17 @@ Public Class EditTests
                         Assert.AreEqual(Texts.srenge1, Forms.MainDisp.Lbls(18).Text)
                         Assert.AreEqual({-200, 200}, {setdata(Com_0023), setdata(Com_0024)})
                         Assert.IsTrue(Forms.MainDisp.BtnSets(19).Visible)
+                    End Sub,
+                    Sub() Forms.MainDisp.TabControl2.SelectedIndex = 0,
+                    Choose(Of SelectDisp)(6, 1),
+                    Choose(Of SelectDisp)(7, 1),
+                    Sub() Forms.MainDisp.TabControl2.SelectedIndex = 1,
+                    Choose(Of SelectDisp2)(17, 1),
+                    Choose(Of SelectDisp2)(18, 4),
+                    Sub()
+                        ' With one decimal on the first channel and none on the second.
+                        Assert.AreEqual({1, 0}, {setdata(Com_0012), setdata(Com_0022)})
+                        Assert.AreEqual({-148, 212}, {setdata(Com_0023), setdata(Com_0024)})
                     End Sub)
     End Sub
 
@@ -93,13 +104,18 @@ Public Class EditTests
                     End Sub,
                     Answer(DialogResult.OK),
                     Sub()
+                        Forms.SettingTime.Text_Time1.Text = "600"
+                        Forms.SettingTime.OK.PerformClick()
+                    End Sub,
+                    Answer(DialogResult.OK),
+                    Sub()
                         Forms.SettingTime.Text_Time1.Text = "2"
                         Forms.SettingTime.Text_Time2.Text = "5"
                         Forms.SettingTime.OK.PerformClick()
                     End Sub,
                     Function() Not IsOpen(Of SettingTime)(),
                     Sub()
-                        Assert.AreEqual({Texts.msg025}, Shown)
+                        Assert.AreEqual({Texts.msg025, Texts.msg025}, Shown)
                         Assert.AreEqual("02:05", Forms.MainDisp.Lbls(31).Text)
                     End Sub)
     End Sub

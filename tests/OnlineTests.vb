@@ -86,6 +86,23 @@ Public Class OnlineTests
     End Sub
 
     <Test>
+    Public Sub SensorListsOpenAfterATypeChangeLeftASensorCodeTheTypeLacks()
+        Controller = StartController()
+        WriteController("0011", 20)
+        WriteController("0021", 20)
+        PlayOnline(Choose(Of SelectDisp)(5, 1),
+                   Function() CommState = DOMONITOR AndAlso Not IsOpen(Of ReadDisp)(),
+                   Choose(Of SelectDisp)(6, 2),
+                   Function() CommState = DOMONITOR AndAlso Not IsOpen(Of ReadDisp)(),
+                   Sub() Forms.MainDisp.TabControl2.SelectedIndex = 1,
+                   Choose(Of SelectDisp2)(17, 1),
+                   Function() CommState = DOMONITOR AndAlso Not IsOpen(Of ReadDisp)(),
+                   Choose(Of SelectDisp2)(18, 3),
+                   Function() CommState = DOMONITOR AndAlso Not IsOpen(Of ReadDisp)(),
+                   Sub() Assert.AreEqual({1, 2, 1, 3}, {ReadController("0010"), ReadController("0011"), ReadController("0020"), ReadController("0021")}))
+    End Sub
+
+    <Test>
     Public Sub ManualOutputIsWrittenInManualMode()
         Controller = StartController()
         WriteController("0082", &H800)
@@ -145,8 +162,7 @@ Public Class OnlineTests
                     Sub() Forms.MainDisp.Menu_Down.PerformClick(),
                     Answer(DialogResult.Yes),
                     Answer(DialogResult.Yes),
-                    Function() IsOpen(Of ReadDisp)(),
-                    Function() Not IsOpen(Of ReadDisp)() AndAlso CommState = DOCONF,
+                    Function() Not SubDownLoad_flg AndAlso CommState = DOCONF,
                     Sub()
                         Assert.AreEqual(100, ReadController("0001"))
                         Assert.IsFalse(onlineflg)

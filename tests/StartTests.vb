@@ -6,8 +6,12 @@ Public Class StartTests
     <Test>
     Public Sub StartReadsTheControllerAndShowsTheMainScreen()
         Controller = StartController()
-        PlayProgram(Function() IsOpen(Of MainDisp)() AndAlso CommState = DOCONF,
+        PlayProgram(Function() IsOpen(Of Opening)(),
+                    Sub() Forms.Opening.Close(),
+                    Answer(DialogResult.No),
+                    Function() IsOpen(Of MainDisp)() AndAlso CommState = DOCONF,
                     Sub()
+                        Assert.AreEqual({Texts.msg001}, Shown)
                         Assert.AreEqual("1.00", Forms.MainDisp.Lbls(1).Text)
                         Assert.AreEqual("25", Forms.MainDisp.LblCH1PV.Text)
                         Assert.AreEqual("45.2", Forms.MainDisp.LblMV.Text)
@@ -17,7 +21,9 @@ Public Class StartTests
 
     <Test>
     Public Sub WithoutControllerThePortDialogLeadsToTheOfflineScreen()
+        SaveSetting(REGNAME1, REGNAME2, "Port", "COM12")
         PlayOffline(Sub()
+                        Assert.AreEqual(12, PortNo)
                         Assert.AreEqual("0.00", Forms.MainDisp.Lbls(1).Text)
                         Assert.AreEqual("2.0", Forms.MainDisp.Lbls(10).Text)
                         Assert.AreEqual(Texts.msg021, Forms.MainDisp.Lbl_ONLINE.Text)
