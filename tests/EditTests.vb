@@ -50,13 +50,7 @@ Public Class EditTests
 
     <Test>
     Public Sub SelectDispInputTypeResetsTheRangeAndLimits()
-        PlayOffline(Sub() Forms.MainDisp.BtnSets(5).PerformClick(),
-                    Function() IsOpen(Of SelectDisp)(),
-                    Sub()
-                        Forms.SelectDisp.MyRadioButtones(2).Checked = True
-                        Forms.SelectDisp.Button1.PerformClick()
-                    End Sub,
-                    Function() Not IsOpen(Of SelectDisp)(),
+        PlayOffline(Choose(Of SelectDisp)(5, 2),
                     Sub()
                         Assert.AreEqual(Texts.msg420, Forms.MainDisp.Lbls(5).Text)
                         Assert.AreEqual(Texts.srenge36, Forms.MainDisp.Lbls(6).Text)
@@ -68,13 +62,7 @@ Public Class EditTests
     <Test>
     Public Sub SelectDisp2SensorSetsTheSecondChannelsLimits()
         PlayOffline(Sub() Forms.MainDisp.TabControl2.SelectedIndex = 1,
-                    Sub() Forms.MainDisp.BtnSets(18).PerformClick(),
-                    Function() IsOpen(Of SelectDisp2)(),
-                    Sub()
-                        Forms.SelectDisp2.MyRadioButtones(1).Checked = True
-                        Forms.SelectDisp2.Button1.PerformClick()
-                    End Sub,
-                    Function() Not IsOpen(Of SelectDisp2)(),
+                    Choose(Of SelectDisp2)(18, 1),
                     Sub()
                         Assert.AreEqual(Texts.srenge1, Forms.MainDisp.Lbls(18).Text)
                         Assert.AreEqual({-200, 200}, {setdata(Com_0023), setdata(Com_0024)})
