@@ -16,11 +16,11 @@ Partial Public Class MainDisp
         If res = MsgBoxResult.Yes Then
             ' Yesの時はアプリケーションを終了
             If stanbyflg = True Then
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Port", Port) 'ＣＯＭポート
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Speed", Speed) 'Spped
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Parity", Parity) 'Parity
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Databit", Databit) 'Datebit
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Stopbit", Stopbit) 'Stopbit
+                SaveSetting(REGNAME1, REGNAME2, "Port", Port) 'ＣＯＭポート
+                SaveSetting(REGNAME1, REGNAME2, "Speed", Speed) 'Spped
+                SaveSetting(REGNAME1, REGNAME2, "Parity", Parity) 'Parity
+                SaveSetting(REGNAME1, REGNAME2, "Databit", Databit) 'Datebit
+                SaveSetting(REGNAME1, REGNAME2, "Stopbit", Stopbit) 'Stopbit
                 ComNo = Val(strAdr)
                 ' The address is kept as at least two digits, e.g. "7" becomes "07", while 12
                 ' stays "12".
@@ -29,10 +29,10 @@ Partial Public Class MainDisp
                 Else
                     strAdr = Format(ComNo, "")
                 End If
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "stradr", strAdr) 'stradr
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Protocol", Format(Protocol, "")) 'Protocol
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "T_out", T_out) 'Timeout
-                SaveSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Sendtime", Sendtime) 'Sendtime情報の保存
+                SaveSetting(REGNAME1, REGNAME2, "stradr", strAdr) 'stradr
+                SaveSetting(REGNAME1, REGNAME2, "Protocol", Format(Protocol, "")) 'Protocol
+                SaveSetting(REGNAME1, REGNAME2, "T_out", T_out) 'Timeout
+                SaveSetting(REGNAME1, REGNAME2, "Sendtime", Sendtime) 'Sendtime情報の保存
             End If
             ' The timer is stopped before the port is closed so a tick cannot start a read on a
             ' port that is closing.

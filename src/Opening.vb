@@ -3,7 +3,7 @@ Public Class Opening
         '========《Ｖ１０１Ｂ　ＯＳ１１５４対応》========
         Beep()
         ' Saved port name, or "COM1" when none is stored.
-        Port = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Port", "COM1")
+        Port = GetSetting(REGNAME1, REGNAME2, "Port", "COM1")
         ' The number after "COM" is read, so "COM3" gives 3 and "COM12" gives 12.
         PortNo = Val(Mid(Port, 4))
         '=================================================()

@@ -2,15 +2,15 @@ Public Class SubDisp_Com
     Private Sub SubDisp_Com_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim s As String
         ' Missing registry values fall back to the defaults given here.
-        Hedar.Port = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Port", "COM1")                 ' 通信ポート
-        Hedar.Speed = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Speed", "9600")               ' 通信速度
-        Hedar.Parity = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Parity", "EVEN")             ' パリティ
-        Hedar.Databit = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Databit", "7")              ' データビット数
-        Hedar.Stopbit = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Stopbit", "1")              ' ストップビット
-        Hedar.strAdr = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "strAdr", "00")               ' 局アドレス
-        Hedar.Protocol = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Protocol", "0")            ' プロトコル
-        Hedar.T_out = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "T_out", "400")                ' タイムアウト
-        Hedar.Sendtime = GetSetting("SHINKO LORBEVIO", "ALTALIX-SE001M", "Sendtime", "0")            ' 送信待ち時間（mS）
+        Hedar.Port = GetSetting(REGNAME1, REGNAME2, "Port", "COM1")                 ' 通信ポート
+        Hedar.Speed = GetSetting(REGNAME1, REGNAME2, "Speed", "9600")               ' 通信速度
+        Hedar.Parity = GetSetting(REGNAME1, REGNAME2, "Parity", "EVEN")             ' パリティ
+        Hedar.Databit = GetSetting(REGNAME1, REGNAME2, "Databit", "7")              ' データビット数
+        Hedar.Stopbit = GetSetting(REGNAME1, REGNAME2, "Stopbit", "1")              ' ストップビット
+        Hedar.strAdr = GetSetting(REGNAME1, REGNAME2, "strAdr", "00")               ' 局アドレス
+        Hedar.Protocol = GetSetting(REGNAME1, REGNAME2, "Protocol", "0")            ' プロトコル
+        Hedar.T_out = GetSetting(REGNAME1, REGNAME2, "T_out", "400")                ' タイムアウト
+        Hedar.Sendtime = GetSetting(REGNAME1, REGNAME2, "Sendtime", "0")            ' 送信待ち時間（mS）
         '-- コンボボックス --
         s = Mid(Hedar.Port, 4, 1)
         ' Only the fourth character is read, so "COM3" gives "3" and selects index 2 of the eight
