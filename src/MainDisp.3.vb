@@ -112,9 +112,9 @@ Partial Public Class MainDisp
                 ' below.
                 res = MsgBox(My.Resources.msg010, MsgBoxStyle.YesNo + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.Critical, My.Resources.msg003)
                 ' On Retry onlineflg stays True and the screen stays as it was; only the state is
-                ' set to 3.
+                ' set to DOSPEED.
                 If res = MsgBoxResult.Retry Then
-                    CommState = 3
+                    CommState = DOSPEED
                     Exit Sub
                 ElseIf res = MsgBoxResult.Cancel Then
                     MsgBox(My.Resources.msg006, MsgBoxStyle.Critical, My.Resources.msg002)
@@ -141,7 +141,7 @@ Partial Public Class MainDisp
                         Menu_Set.Enabled = False
                         ' Accepting keeps the new settings as the old ones and sets TypeChangeflg
                         ' so the next display pass rebuilds the item layout.
-                        CommState = 7
+                        CommState = DOALLREAD
                         MonOPUSE_Old = MonOPUSE
                         MonKeyuse1_Old = MonKeyuse1
                         TypeChangeflg = True
@@ -161,7 +161,7 @@ Partial Public Class MainDisp
 
                         ' Declining closes the port and puts the current settings back to the
                         ' values held before they changed.
-                        CommState = 13
+                        CommState = DOCONF
                         MonOPUSE = MonOPUSE_Old1
                         MonKeyuse1 = MonKeyuse1_Old1
                 End Select
@@ -173,7 +173,7 @@ Partial Public Class MainDisp
                                     MsgBoxStyle.Question + MsgBoxStyle.YesNo, _
                                     My.Resources.msg003)
                     onlineflg = True
-                    ' Yes starts a download with state 9; No goes online with state 5 and drops
+                    ' Yes starts a download with DOALLSET; No goes online with DOMONITOR and drops
                     ' the pending change.
                     Select Case ItemNo
                         Case MsgBoxResult.Yes
@@ -183,7 +183,7 @@ Partial Public Class MainDisp
                             Lbl_STANDBY.Text = My.Resources.msg022
                             Lbl_STANDBY.BackColor = Color.Aqua
                             Menu_Set.Enabled = False
-                            CommState = 9
+                            CommState = DOALLSET
                             DownLoad_flg = True
                         Case Else
                             Cmd_ONLINE.Text = My.Resources.msg021
@@ -192,7 +192,7 @@ Partial Public Class MainDisp
                             Lbl_STANDBY.Text = My.Resources.msg022
                             Lbl_STANDBY.BackColor = Color.Aqua
                             Menu_Set.Enabled = False
-                            CommState = 5
+                            CommState = DOMONITOR
                             datachengeflg2 = False
                     End Select
                 Else
@@ -203,7 +203,7 @@ Partial Public Class MainDisp
                     Lbl_STANDBY.Text = My.Resources.msg022
                     Lbl_STANDBY.BackColor = Color.Aqua
                     Menu_Set.Enabled = False
-                    CommState = 5
+                    CommState = DOMONITOR
                 End If
             Else
                 ' When PRS_flg is still False after the checks, the port is closed and the screen
@@ -218,7 +218,7 @@ Partial Public Class MainDisp
                 Lbl_STANDBY.BackColor = Color.White
                 Menu_Set.Enabled = True
                 MsgBox(My.Resources.msg411, , vbNullString)
-                CommState = 13
+                CommState = DOCONF
             End If
         Else
             ' Going offline stores the current settings as the old ones so the next online check
@@ -232,7 +232,7 @@ Partial Public Class MainDisp
             Lbl_STANDBY.Text = My.Resources.msg023
             Lbl_STANDBY.BackColor = Color.White
             Menu_Set.Enabled = True
-            CommState = 13
+            CommState = DOCONF
             ' Clicking while online always takes this path, so the button toggles between online
             ' and offline.
             MonOPUSE_Old = MonOPUSE

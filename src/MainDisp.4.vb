@@ -716,10 +716,10 @@ Partial Public Class MainDisp
         STDComm.EventsCheck = True
 
         ' The S suffix makes the mask a Short equal to -32768, the top bit of a 16-bit status
-        ' word. Either channel reporting it puts the link into state 7, the same state
-        ' Menu_Upload_Click sets.
+        ' word. Either channel reporting it puts the link into DOALLREAD, the same
+        ' state Menu_Upload_Click sets.
         If (((MonCH1STATUS And &H8000S) = &H8000S) Or ((MonCH2STATUS And &H8000S) = &H8000S)) Then
-            CommState = 7
+            CommState = DOALLREAD
             GroupBox2flg = True
             datachengeflg = True
         End If
@@ -867,7 +867,7 @@ Partial Public Class MainDisp
             ' sets CommState to 7, the same state statecomchk sets.
             Timer_Main.Enabled = False
             TypeChangeflg = True
-            CommState = 7
+            CommState = DOALLREAD
         Else
             Beep()
             Exit Sub

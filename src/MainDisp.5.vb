@@ -38,7 +38,7 @@ Partial Public Class MainDisp
                 ' Polling stops before CommState changes, so no Tick reads the device while the
                 ' download state is set.
                 Timer_Main.Enabled = False
-                Hedar.CommState = 9
+                Hedar.CommState = DOALLSET
 
             Else                                                 'オフライン
                 If MsgBox(My.Resources.Resources.msg074, vbYesNo + vbQuestion) = vbYes Then
@@ -92,7 +92,7 @@ Partial Public Class MainDisp
                     ' in the same order.
                     Timer_Main.Enabled = False
 
-                    Hedar.CommState = 9
+                    Hedar.CommState = DOALLSET
                     Hedar.datachengeflg2 = False
 
 

@@ -110,7 +110,7 @@ Public Class SelectDisp2
         datachengeflg = True                        'データチェンジフラグTrue
 
         If onlineflg = True Then
-            CommState = 8
+            CommState = DOSET
             Call Limitchk_sensor2()
 
             If setdata(17) = 0 Or setdata(17) = 1 Then '月系統、日系統の設定の復元

@@ -190,7 +190,7 @@ Public Class SettingDisp
             ' When online, only the communication state is set. The main screen is not refreshed,
             ' and the SetNo 6 and 7 follow-up below is skipped.
             If onlineflg = True Then
-                CommState = 8
+                CommState = DOSET
             Else
                 If ManualSetFlg = False Then
                     datachengeflg2 = True
@@ -522,7 +522,7 @@ Public Class SettingDisp
                 setdata(SetNo) = CShort(Val(mySetVal))
 
                 If onlineflg = True Then
-                    CommState = 8
+                    CommState = DOSET
                 Else
 
                     If ManualSetFlg = False Then

@@ -92,7 +92,7 @@ Public Class SettingTime
         setdata(SetNo) = tmp1
         ''即時モード
         If onlineflg = True Then
-            CommState = 8
+            CommState = DOSET
         Else
             MainDisp.SelectDispItem()
         End If
