@@ -409,8 +409,8 @@ Module Hedar
                 Next J
                 ' Indices 38 and 39 are the Com_00A0 and Com_00A1 slots. They hold the same values
                 ' that ReadDataSet copies into MonVERSION and MonOPUSE after a device read.
-                MonVERSION = CShort(inifile_data(38))
-                MonOPUSE = CShort(inifile_data(39))
+                MonVERSION = CShort(inifile_data(Com_00A0))
+                MonOPUSE = CShort(inifile_data(Com_00A1))
                 FileClose(lvliFiNum)
             Else
                 MsgBox(My.Resources.msg148, MsgBoxStyle.Critical)
@@ -427,8 +427,8 @@ Module Hedar
                     Input(lvliFiNum, inifile_data(J))
                     setdata(J) = CShort(inifile_data(J))
                 Next J
-                MonVERSION = CShort(inifile_data(38))
-                MonOPUSE = CShort(inifile_data(39))
+                MonVERSION = CShort(inifile_data(Com_00A0))
+                MonOPUSE = CShort(inifile_data(Com_00A1))
                 FileClose(lvliFiNum)
                 stanbyflg = True
             Else

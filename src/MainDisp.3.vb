@@ -90,8 +90,8 @@ Partial Public Class MainDisp
 
             ' Right keeps the last four hex digits, e.g. a command address of 0x75 is sent as
             ' "0075".
-            Itemdata = Microsoft.VisualBasic.Right("0000" & Microsoft.VisualBasic.Hex(CommandAdr(32 + 6)), 4)     '送信データエリアセット
-            Dim str As String = Sendcomm(32, 32, "03", Itemdata, "", 3)
+            Itemdata = Microsoft.VisualBasic.Right("0000" & Microsoft.VisualBasic.Hex(CommandAdr(Com_00A0)), 4)     '送信データエリアセット
+            Dim str As String = Sendcomm(addres, subaddres, "03", Itemdata, "", 3)
             Dim vr As String
             ' The version digit sits one character later in a MODBUS reply than in the other
             ' protocol, and Version_No is only updated for MODBUS.
@@ -251,25 +251,24 @@ Partial Public Class MainDisp
         Dim ssdata As Long
         STDComm.EventsCheck = True 'ここで戻るとおかしいことになる
         StatusLabel1.Text = ""
-        ' ReadNo maps to commands as 0=32, 1=35, 2=34, 3=37, 4=33, 5=36; anything above 6 reads
-        ' 32.
+        ' Anything above 6 reads Com_0080.
         Select Case ReadNo
             Case 0
-                Cmd = 32 'コマンドＮｏ設定　
+                Cmd = Com_0080 'コマンドＮｏ設定　
             Case 1
-                Cmd = 35
+                Cmd = Com_0090
             Case 2
-                Cmd = 34
+                Cmd = Com_0082
             Case 3
-                Cmd = 37
+                Cmd = Com_0092
             Case 4
-                Cmd = 33
+                Cmd = Com_0081
             Case 5
-                Cmd = 36
+                Cmd = Com_0091
             Case 6
                 '20170201 ---------------------------------
             Case Else
-                Cmd = 32    'コマンドＮｏ設定　
+                Cmd = Com_0080    'コマンドＮｏ設定　
         End Select
         ' Case 6 leaves Cmd unused and reads a register picked by Version_No instead of one from
         ' the command table.
@@ -278,21 +277,21 @@ Partial Public Class MainDisp
 
             rd_com = Microsoft.VisualBasic.Mid(CommandNo(Cmd), 5, 4) 'リードコマンドセット　(検索文字,開始位置,検索数)
             STDComm.EventsCheck = True 'ここで戻るとおかしいことになる
-            str = Sendcomm(32, 32, "03", rd_com, "", 3) 'リードコマンドセット　(検索文字,開始位置,検索数)
+            str = Sendcomm(addres, subaddres, "03", rd_com, "", 3) 'リードコマンドセット　(検索文字,開始位置,検索数)
             Commstopflg = False 'Update 2011.09.21
 
             BeforDeviceCom = Microsoft.VisualBasic.Mid(str, 1, 1)
             ' The first character of the reply is ASCII ACK (6) on success or NAK (21) on
             ' rejection, and the reply is empty on a timeout.
             Select Case BeforDeviceCom
-                Case ChrW(6)
+                Case ChrW(ACK)
                     StatusLabel2.Text = "" '通信ストップキャンセル
                     StatusLabel2.BackColor = Color.White
                     StatusLabel1.Text = "OK"
                     ReadDataSet(str, Cmd)
                     Dummy_flg = False 'Update 2011.09.26
 
-                Case ChrW(21)
+                Case ChrW(NAK)
                     StatusLabel2.Text = "" '通信ストップキャンセル
                     StatusLabel2.BackColor = Color.White
                     StatusLabel1.Text = "NG"
@@ -325,7 +324,7 @@ Partial Public Class MainDisp
 
             BeforDeviceCom = Microsoft.VisualBasic.Mid(str, 1, 1)
             Select Case BeforDeviceCom
-                Case ChrW(6)
+                Case ChrW(ACK)
                     StatusLabel2.Text = "" '通信ストップキャンセル
                     StatusLabel2.BackColor = Color.White
                     StatusLabel1.Text = "OK"
@@ -339,7 +338,7 @@ Partial Public Class MainDisp
                         USB_flg = False
                     End If
                     Dummy_flg = False 'Update 2011.09.26
-                Case ChrW(21)
+                Case ChrW(NAK)
                     StatusLabel2.Text = "" '通信ストップキャンセル
                     StatusLabel2.BackColor = Color.White
                     StatusLabel1.Text = "NG"
@@ -365,7 +364,7 @@ Partial Public Class MainDisp
         End If
         ReadNo = ReadNo + 1
         ' Cases 0 to 6 make one full pass of seven calls, each reading one item, before the cycle
-        ' starts over at command 32.
+        ' starts over at Com_0080.
         If ReadNo > 6 Then
             ReadNo = 0
         End If
@@ -410,9 +409,9 @@ Partial Public Class MainDisp
                     Lbl_UP1.BackColor = Color.White
                     Lbl_DOWN1.BackColor = Color.Red
                 Else
-                    ' Indexes 32 and 35 are the measured values of channels 1 and 2, and 33 and 36
-                    ' their outputs, matching the commands read in ReadPara.
-                    LblCH1PV.Text = MakeTextdata(32)
+                    ' Com_0080 and Com_0090 are the measured values of channels 1 and 2, and
+                    ' Com_0081 and Com_0091 their outputs, matching the commands read in ReadPara.
+                    LblCH1PV.Text = MakeTextdata(Com_0080)
                     Lbl_UP1.BackColor = Color.White
                     Lbl_DOWN1.BackColor = Color.White
                 End If
@@ -428,13 +427,13 @@ Partial Public Class MainDisp
                     Lbl_UP2.BackColor = Color.White
                     Lbl_DOWN2.BackColor = Color.Red
                 Else
-                    LblCH2PV.Text = MakeTextdata(35)
+                    LblCH2PV.Text = MakeTextdata(Com_0090)
                     Lbl_UP2.BackColor = Color.White
                     Lbl_DOWN2.BackColor = Color.White
                 End If
             End If
-            LblMV.Text = MakeTextdata(33)
-            LblMV2.Text = MakeTextdata(36)
+            LblMV.Text = MakeTextdata(Com_0081)
+            LblMV2.Text = MakeTextdata(Com_0091)
         End If
         ' After a data change everything is redrawn, but the item layout only when the type
         ' changed too.

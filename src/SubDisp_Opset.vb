@@ -521,9 +521,9 @@ Public Class SubDisp_Opset
         If sender Is Cmd_Btn1 Then
             'OKボタンクリック 
             MonOPUSE_Old1 = MonOPUSE
-            ' The accepted flags are stored in setdata(39) and in the Old1 copies before the main
-            ' screen is refreshed.
-            setdata(39) = MonOPUSE
+            ' The accepted flags are stored in setdata(Com_00A1) and in the Old1 copies before the
+            ' main screen is refreshed.
+            setdata(Com_00A1) = MonOPUSE
             MonKeyuse1_Old1 = MonKeyuse1
             ' TypeChangeflg is set before SelectDispItem runs.
             TypeChangeflg = True
