@@ -332,7 +332,7 @@ Partial Public Class MainDisp
                     ssdata = Val("&H" & STDComm.GetNData(str, 1))
                     ' Only bit 0 of the reply decides USB mode, e.g. a value of 3 sets USB_flg and
                     ' a value of 2 clears it.
-                    If (ssdata And 1) = 1 Then
+                    If (ssdata And B0) = B0 Then
                         USB_flg = True
                     Else
                         USB_flg = False
@@ -399,12 +399,12 @@ Partial Public Class MainDisp
             LblCH1PV.TextAlign = Drawing.ContentAlignment.MiddleRight
             ' Bit 0 (over range) is tested before bit 1 (under range), so a status of 3 lights
             ' only the UP lamp.
-            If (MonCH1STATUS And 1) = 1 Then
+            If (MonCH1STATUS And B0) = B0 Then
                 LblCH1PV.Text = "----"
                 Lbl_UP1.BackColor = Color.Red
                 Lbl_DOWN1.BackColor = Color.White
             Else
-                If (MonCH1STATUS And 2) = 2 Then
+                If (MonCH1STATUS And B1) = B1 Then
                     LblCH1PV.Text = "----"
                     Lbl_UP1.BackColor = Color.White
                     Lbl_DOWN1.BackColor = Color.Red
@@ -417,12 +417,12 @@ Partial Public Class MainDisp
                 End If
             End If
             LblCH2PV.TextAlign = Drawing.ContentAlignment.MiddleRight
-            If (MonCH2STATUS And 1) = 1 Then
+            If (MonCH2STATUS And B0) = B0 Then
                 LblCH2PV.Text = "----"
                 Lbl_UP2.BackColor = Color.Red
                 Lbl_DOWN2.BackColor = Color.White
             Else
-                If (MonCH2STATUS And 2) = 2 Then
+                If (MonCH2STATUS And B1) = B1 Then
                     LblCH2PV.Text = "----"
                     Lbl_UP2.BackColor = Color.White
                     Lbl_DOWN2.BackColor = Color.Red

@@ -17,7 +17,7 @@ Partial Public Class MainDisp
     Public Sub ItemDisplay1()
 
         '   CH2 使用/不使用
-        If (MonKeyuse1 And 8) = 8 Then
+        If (MonKeyuse1 And B3) = B3 Then
             '   CH2不使用の場合
             '   設定値、測定値項目を非表示
 
@@ -38,7 +38,7 @@ Partial Public Class MainDisp
         Else
             '   CH2使用中の場合
             '   設定値、測定値項目を表示
-            If (MonOPUSE And &H4) = &H0 Then
+            If (MonOPUSE And B2) = 0 Then
                 'メインタブへリンクする配列の数を変更
                 BtnSets(19).Visible = True
                 Lbls(19).Visible = True
@@ -72,7 +72,7 @@ Partial Public Class MainDisp
 
             ' Only the six combinations of bits &H8, &H10 and &H20 listed here are handled. Any
             ' other, such as all three set, leaves items 5, 6, 17 and 18 as they were.
-            If (MonOPUSE And &H8) = &H0 And (MonOPUSE And &H10) = &H0 And (MonOPUSE And &H20) = &H0 Then
+            If (MonOPUSE And B3) = 0 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = 0 Then
 
                 BtnSets(5).Visible = True
                 Lbls(5).Visible = True
@@ -90,7 +90,7 @@ Partial Public Class MainDisp
                 Lbls(18).Visible = True
                 VisibleSet(18) = True
 
-            ElseIf (MonOPUSE And &H8) = &H8 And (MonOPUSE And &H10) = &H0 And (MonOPUSE And &H20) = &H0 Then
+            ElseIf (MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = 0 Then
                 BtnSets(5).Visible = False
                 Lbls(5).Visible = False
                 VisibleSet(5) = False
@@ -107,7 +107,7 @@ Partial Public Class MainDisp
                 Lbls(18).Visible = True
                 VisibleSet(18) = True
 
-            ElseIf (MonOPUSE And &H8) = &H0 And (MonOPUSE And &H10) = &H10 And (MonOPUSE And &H20) = &H0 Then
+            ElseIf (MonOPUSE And B3) = 0 And (MonOPUSE And B4) = B4 And (MonOPUSE And B5) = 0 Then
 
                 BtnSets(5).Visible = False
                 Lbls(5).Visible = False
@@ -126,7 +126,7 @@ Partial Public Class MainDisp
                 VisibleSet(18) = True
 
 
-            ElseIf (MonOPUSE And &H8) = &H8 And (MonOPUSE And &H10) = &H10 And (MonOPUSE And &H20) = &H0 Then
+            ElseIf (MonOPUSE And B3) = B3 And (MonOPUSE And B4) = B4 And (MonOPUSE And B5) = 0 Then
 
                 ' With option bits &H8 and &H10 both set, item 5 is hidden and forced to 2, so the
                 ' user cannot change it. ItemDisplay3 reads setdata(5), so when it runs after this
@@ -147,7 +147,7 @@ Partial Public Class MainDisp
                 BtnSets(18).Visible = True
                 Lbls(18).Visible = True
                 VisibleSet(18) = True
-            ElseIf (MonOPUSE And &H8) = &H0 And (MonOPUSE And &H10) = &H0 And (MonOPUSE And &H20) = &H20 Then
+            ElseIf (MonOPUSE And B3) = 0 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5 Then
 
                 BtnSets(5).Visible = False
                 Lbls(5).Visible = False
@@ -165,7 +165,7 @@ Partial Public Class MainDisp
                 Lbls(18).Visible = True
                 VisibleSet(18) = True
 
-            ElseIf (MonOPUSE And &H8) = &H8 And (MonOPUSE And &H10) = &H0 And (MonOPUSE And &H20) = &H20 Then
+            ElseIf (MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5 Then
 
                 BtnSets(5).Visible = False
                 Lbls(5).Visible = False
@@ -190,7 +190,7 @@ Partial Public Class MainDisp
         ' This block runs after the CH2 branch and overrides it, even when CH2 is marked unused.
         ' Items 5 and 6 are shown, items 17 to 26 are hidden, and the CH2 group box and tab 1
         ' become visible while the measured-value labels inside stay hidden. It must stay last.
-        If (MonOPUSE And &H80) = &H80 Then
+        If (MonOPUSE And B7) = B7 Then
 
             BtnSets(5).Visible = True
             Lbls(5).Visible = True
@@ -331,7 +331,7 @@ Partial Public Class MainDisp
                 BtnSets(14).Visible = False
                 Lbls(14).Visible = False
                 VisibleSet(14) = False
-                If (MonOPUSE And &H80) = &H80 Then
+                If (MonOPUSE And B7) = B7 Then
                     Select Case setdata(17)
                         Case 0, 1
                             BtnSets(20).Visible = True
@@ -357,7 +357,7 @@ Partial Public Class MainDisp
         End Select
 
         '   PID制御方式  PID/PI
-        If (MonOPUSE And &H4) = &H0 Then
+        If (MonOPUSE And B2) = 0 Then
 
             ' Same rule as for CH1 above, applied to CH2 with setdata(17) and setdata(18) on items
             ' 19 and 26. It is skipped when option bit &H4 is set, the bit that makes ItemDisplay1
@@ -415,7 +415,7 @@ Partial Public Class MainDisp
 
 
         '       AT方式  On/Off
-        If (MonOPUSE And &H4) = &H0 Then
+        If (MonOPUSE And B2) = 0 Then
 
             ' The setdata(30) value that hides item 31 depends on option bit &H4: 4 when the bit
             ' is clear, 3 when it is set.
@@ -447,7 +447,7 @@ Partial Public Class MainDisp
         End If
 
         '   CH1：流量入力　/ CH2：温度、流量(入力)、流量(換算)の表示 (CH1 温度/流量/温度(流量)制御)
-        If (MonOPUSE And &H8) = &H8 And (MonOPUSE And &H10) = &H0 And (MonOPUSE And &H20) = &H20 Then
+        If (MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5 Then
 
             ' Runs after the CH1 and CH2 blocks above and overrides their choice of items 7, 14,
             ' 19 and 26 for this one option combination, so it must stay after them.
@@ -482,7 +482,7 @@ Partial Public Class MainDisp
     Public Sub AUTO_MANUALDisplay()
         ' Bit &H800 of the CH1 status decides whether item 16 is offered. Label 15 is refreshed on
         ' both paths, label 16 only while it is shown.
-        If (MonCH1STATUS And &H800) = &H800 Then
+        If (MonCH1STATUS And B11) = B11 Then
             BtnSets(16).Visible = True
             Lbls(16).Visible = True
             LblTs(16).Visible = True
@@ -715,10 +715,9 @@ Partial Public Class MainDisp
 
         STDComm.EventsCheck = True
 
-        ' The S suffix makes the mask a Short equal to -32768, the top bit of a 16-bit status
-        ' word. Either channel reporting it puts the link into DOALLREAD, the same
-        ' state Menu_Upload_Click sets.
-        If (((MonCH1STATUS And &H8000S) = &H8000S) Or ((MonCH2STATUS And &H8000S) = &H8000S)) Then
+        ' B15 is the top bit of a 16-bit status word, a Short equal to -32768. Either channel
+        ' reporting it puts the link into DOALLREAD, the same state Menu_Upload_Click sets.
+        If (((MonCH1STATUS And B15) = B15) Or ((MonCH2STATUS And B15) = B15)) Then
             CommState = DOALLREAD
             GroupBox2flg = True
             datachengeflg = True

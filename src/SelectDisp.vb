@@ -58,7 +58,7 @@ Public Class SelectDisp
                 Lbl_Type.Text = My.Resources.btn029
             Case 30
                 ' Bit &H4 of MonOPUSE selects which option list and count are shown.
-                If (MonOPUSE And &H4) = 0 Then
+                If (MonOPUSE And B2) = 0 Then
                     ItemNo = 4
                     Resno = 357 '0502
                 Else
@@ -151,7 +151,7 @@ Public Class SelectDisp
                 End If
                 ' When bit &H80 of MonOPUSE is set, the second group setdata(17) to setdata(21)
                 ' follows the first.
-                If (MonOPUSE And &H80) = &H80 Then
+                If (MonOPUSE And B7) = B7 Then
                     If SetNo = 7 Then
                         Select Case setdata(7) '
                             Case 0
@@ -184,7 +184,7 @@ Public Class SelectDisp
                 setdata(9) = High_lim
                 setdata(8) = Low_lim
 
-                If (MonOPUSE And &H80) = &H80 Then
+                If (MonOPUSE And B7) = B7 Then
                     '次のTS-21を参考に追加1/26
                     If SetNo = 5 Then
                         ' Copies the first group's selection into the second group before its
@@ -222,7 +222,7 @@ Public Class SelectDisp
                                 Setdecmflg = False : DecimalPoint = 0
                         End Select
 
-                        If ((MonOPUSE And &H80) = &H80) Then
+                        If ((MonOPUSE And B7) = B7) Then
                             Select Case setdata(6)
                                 Case 1, 2, 4, 5, 10, 16, 17, 19, 20, 25
                                     Setdecmflg2 = True
@@ -253,7 +253,7 @@ Public Class SelectDisp
                                 Setdecmflg = False : DecimalPoint = 0
                         End Select
 
-                        If (MonOPUSE And &H80) = &H80 Then
+                        If (MonOPUSE And B7) = B7 Then
                             Select Case setdata(6)
                                 Case 1, 4
                                     Setdecmflg2 = True
@@ -286,7 +286,7 @@ Public Class SelectDisp
                                 DecimalPoint = 4
                         End Select
 
-                        If ((MonOPUSE And &H80) = &H80) Then
+                        If ((MonOPUSE And B7) = B7) Then
                             Setdecmflg2 = True
                             ' The second group takes its decimal count from setdata(19), not
                             ' setdata(7).
@@ -320,7 +320,7 @@ Public Class SelectDisp
                             setdata(8) = setdata(8) * 10
                     End Select
                 End If
-                If (MonOPUSE And &H80) = &H80 Then
+                If (MonOPUSE And B7) = B7 Then
                     If SetNo = 7 Then
                         Select Case setdata(7) '
                             Case 0
@@ -338,11 +338,11 @@ Public Class SelectDisp
             '=================================================()
 
             If SetNo = 15 Then
-                ' Only bit &H800 of MonCH1STATUS follows setdata(15); other bits are kept.
+                ' Only bit B11 of MonCH1STATUS follows setdata(15); other bits are kept.
                 If setdata(15) = 1 Then
-                    MonCH1STATUS = MonCH1STATUS Or &H800
+                    MonCH1STATUS = MonCH1STATUS Or B11
                 Else
-                    MonCH1STATUS = MonCH1STATUS And (Not &H800)
+                    MonCH1STATUS = MonCH1STATUS And (Not B11)
                 End If
             End If
 

@@ -7,44 +7,44 @@ Public Class SubDisp_Opset
     Private Sub SubDisp_Opset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim xx As Short
 
-        If (MonKeyuse1 And 8) = 8 Then
+        If (MonKeyuse1 And B3) = B3 Then
             xx = 12
         Else
             ' Bit 4 picks the group: clear gives indexes 0 to 5, set gives 6 to 11. Within a
             ' group, bits 8, 16 and 32 pick the entry, e.g. bits 4 and 16 set gives index 8.
-            If (MonOPUSE And 4) = 0 Then
+            If (MonOPUSE And B2) = 0 Then
                 'TS sensor
-                If ((MonOPUSE And 8) = 0 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 0) Then
+                If ((MonOPUSE And B3) = 0 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = 0) Then
                     xx = 0
-                ElseIf ((MonOPUSE And 8) = 8 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 0) Then
+                ElseIf ((MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = 0) Then
                     xx = 1
-                ElseIf ((MonOPUSE And 8) = 0 And (MonOPUSE And 16) = 16 And (MonOPUSE And 32) = 0) Then
+                ElseIf ((MonOPUSE And B3) = 0 And (MonOPUSE And B4) = B4 And (MonOPUSE And B5) = 0) Then
                     xx = 2
-                ElseIf ((MonOPUSE And 8) = 8 And (MonOPUSE And 16) = 16 And (MonOPUSE And 32) = 0) Then
+                ElseIf ((MonOPUSE And B3) = B3 And (MonOPUSE And B4) = B4 And (MonOPUSE And B5) = 0) Then
                     xx = 3
-                ElseIf ((MonOPUSE And 8) = 0 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 32) Then
+                ElseIf ((MonOPUSE And B3) = 0 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5) Then
                     xx = 4
-                ElseIf ((MonOPUSE And 8) = 8 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 32) Then
+                ElseIf ((MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5) Then
                     xx = 5
                 End If
-            ElseIf ((MonOPUSE And 4) = 4) Then
+            ElseIf ((MonOPUSE And B2) = B2) Then
                 'Tf sensor
-                If ((MonOPUSE And 8) = 0 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 0) Then
+                If ((MonOPUSE And B3) = 0 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = 0) Then
                     xx = 6
-                ElseIf ((MonOPUSE And 8) = 8 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 0) Then
+                ElseIf ((MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = 0) Then
                     xx = 7
-                ElseIf ((MonOPUSE And 8) = 0 And (MonOPUSE And 16) = 16 And (MonOPUSE And 32) = 0) Then
+                ElseIf ((MonOPUSE And B3) = 0 And (MonOPUSE And B4) = B4 And (MonOPUSE And B5) = 0) Then
                     xx = 8
-                ElseIf ((MonOPUSE And 8) = 8 And (MonOPUSE And 16) = 16 And (MonOPUSE And 32) = 0) Then
+                ElseIf ((MonOPUSE And B3) = B3 And (MonOPUSE And B4) = B4 And (MonOPUSE And B5) = 0) Then
                     xx = 9
-                ElseIf ((MonOPUSE And 8) = 0 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 32) Then
+                ElseIf ((MonOPUSE And B3) = 0 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5) Then
                     xx = 10
-                ElseIf ((MonOPUSE And 8) = 8 And (MonOPUSE And 16) = 0 And (MonOPUSE And 32) = 32) Then
+                ElseIf ((MonOPUSE And B3) = B3 And (MonOPUSE And B4) = 0 And (MonOPUSE And B5) = B5) Then
                     xx = 11
                 End If
             End If
         End If
-        If (MonOPUSE And 128) = 128 Then
+        If (MonOPUSE And B7) = B7 Then
             xx = 13
         End If
 
@@ -70,27 +70,27 @@ Public Class SubDisp_Opset
                 ' Each bit is added only when clear and subtracted only when set. Other bits of
                 ' MonOPUSE are left alone, and an add on a bit that is already set would carry
                 ' into the next bit.
-                If (MonOPUSE And 4) = 4 Then
-                    MonOPUSE = MonOPUSE - 4
+                If (MonOPUSE And B2) = B2 Then
+                    MonOPUSE = MonOPUSE - B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 ' Index 5 and above write the same value to setdata(5) and setdata(17), so both
@@ -99,133 +99,133 @@ Public Class SubDisp_Opset
                 setdata(17) = 0   '専用CT
                 ' In Acid Sensor
             Case 1
-                If (MonOPUSE And 4) = 4 Then
-                    MonOPUSE = MonOPUSE - 4
+                If (MonOPUSE And B2) = B2 Then
+                    MonOPUSE = MonOPUSE - B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 0   '専用CT
                 setdata(17) = 0   '専用CT
             Case 2
-                If (MonOPUSE And 4) = 4 Then
-                    MonOPUSE = MonOPUSE - 4
+                If (MonOPUSE And B2) = B2 Then
+                    MonOPUSE = MonOPUSE - B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 Else
                 End If
-                If (MonOPUSE And 16) <> 16 Then
-                    MonOPUSE = MonOPUSE + 16
+                If (MonOPUSE And B4) <> B4 Then
+                    MonOPUSE = MonOPUSE + B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 1   '併用/表示のみCT
                 setdata(17) = 1   '併用/表示のみCT
             Case 3
-                If (MonOPUSE And 4) = 4 Then
-                    MonOPUSE = MonOPUSE - 4
+                If (MonOPUSE And B2) = B2 Then
+                    MonOPUSE = MonOPUSE - B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) <> 16 Then
-                    MonOPUSE = MonOPUSE + 16
+                If (MonOPUSE And B4) <> B4 Then
+                    MonOPUSE = MonOPUSE + B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 2   '併用/制御_注意型
                 setdata(17) = 2   '併用/制御_注意型
             Case 4
-                If (MonOPUSE And 4) = 4 Then
-                    MonOPUSE = MonOPUSE - 4
+                If (MonOPUSE And B2) = B2 Then
+                    MonOPUSE = MonOPUSE - B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) <> 32 Then
-                    MonOPUSE = MonOPUSE + 32
+                If (MonOPUSE And B5) <> B5 Then
+                    MonOPUSE = MonOPUSE + B5
                 Else
                 End If
                 setdata(5) = 3   'リモート計測モード
                 setdata(17) = 3   'リモート計測モード
             Case 5
-                If (MonOPUSE And 4) = 4 Then
-                    MonOPUSE = MonOPUSE - 4
+                If (MonOPUSE And B2) = B2 Then
+                    MonOPUSE = MonOPUSE - B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) <> 32 Then
-                    MonOPUSE = MonOPUSE + 32
+                If (MonOPUSE And B5) <> B5 Then
+                    MonOPUSE = MonOPUSE + B5
                 Else
                 End If
                 setdata(5) = 3   'リモート計測モード
@@ -233,219 +233,219 @@ Public Class SubDisp_Opset
                 '3SENS TS
             Case 6
                 ' Indexes 6 to 13 set bit 4; indexes 0 to 5 clear it.
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 0   '専用CT
                 setdata(17) = 0   '専用CT
                 '3SENS In Acid Sensor
             Case 7
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 0   '専用CT
                 setdata(17) = 0   '専用CT
             Case 8
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 Else
                 End If
-                If (MonOPUSE And 16) <> 16 Then
-                    MonOPUSE = MonOPUSE + 16
+                If (MonOPUSE And B4) <> B4 Then
+                    MonOPUSE = MonOPUSE + B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 1   '併用/表示のみCT//2004/11.25
                 setdata(17) = 1   '併用/表示のみCT
             Case 9
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) <> 16 Then
-                    MonOPUSE = MonOPUSE + 16
+                If (MonOPUSE And B4) <> B4 Then
+                    MonOPUSE = MonOPUSE + B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 2   '併用/制御_注意型
                 setdata(17) = 2   '併用/制御_注意型
             Case 10
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) <> 32 Then
-                    MonOPUSE = MonOPUSE + 32
+                If (MonOPUSE And B5) <> B5 Then
+                    MonOPUSE = MonOPUSE + B5
                 Else
                 End If
                 setdata(5) = 3   'リモート計測モード
                 setdata(17) = 3   'リモート計測モード
             Case 11
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 Else
                 End If
-                If (MonOPUSE And 32) <> 32 Then
-                    MonOPUSE = MonOPUSE + 32
+                If (MonOPUSE And B5) <> B5 Then
+                    MonOPUSE = MonOPUSE + B5
                 Else
                 End If
                 setdata(5) = 3   'リモート計測モード
                 setdata(17) = 3   'リモート計測モード
             Case 12
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
                 ' Index 12 leaves MonOPUSE exactly as index 9 does (bits 4, 8 and 16). Only bit 8
                 ' of MonKeyuse1 tells them apart, which is why Load checks that bit first.
-                If (MonKeyuse1 And 8) <> 8 Then
-                    MonKeyuse1 = MonKeyuse1 + 8
+                If (MonKeyuse1 And B3) <> B3 Then
+                    MonKeyuse1 = MonKeyuse1 + B3
                 Else
                 End If
-                If (MonOPUSE And 128) = 128 Then
-                    MonOPUSE = MonOPUSE - 128
+                If (MonOPUSE And B7) = B7 Then
+                    MonOPUSE = MonOPUSE - B7
                 End If
 
-                If (MonOPUSE And 8) <> 8 Then
-                    MonOPUSE = MonOPUSE + 8
+                If (MonOPUSE And B3) <> B3 Then
+                    MonOPUSE = MonOPUSE + B3
                 Else
                 End If
-                If (MonOPUSE And 16) <> 16 Then
-                    MonOPUSE = MonOPUSE + 16
+                If (MonOPUSE And B4) <> B4 Then
+                    MonOPUSE = MonOPUSE + B4
                 Else
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 Else
                 End If
                 setdata(5) = 2   ' 連携モード
                 setdata(17) = 2   ' 連携モード
             Case 13
-                If (MonOPUSE And 4) <> 4 Then
-                    MonOPUSE = MonOPUSE + 4
+                If (MonOPUSE And B2) <> B2 Then
+                    MonOPUSE = MonOPUSE + B2
                 Else
                 End If
-                If (MonKeyuse1 And 8) = 8 Then
-                    MonKeyuse1 = MonKeyuse1 - 8
+                If (MonKeyuse1 And B3) = B3 Then
+                    MonKeyuse1 = MonKeyuse1 - B3
                 Else
                 End If
                 ' Index 13 is the only entry that sets bit 128; every other index clears it.
-                If (MonOPUSE And 128) <> 128 Then
-                    MonOPUSE = MonOPUSE + 128
+                If (MonOPUSE And B7) <> B7 Then
+                    MonOPUSE = MonOPUSE + B7
                 End If
 
-                If (MonOPUSE And 8) = 8 Then
-                    MonOPUSE = MonOPUSE - 8
+                If (MonOPUSE And B3) = B3 Then
+                    MonOPUSE = MonOPUSE - B3
                 End If
-                If (MonOPUSE And 16) = 16 Then
-                    MonOPUSE = MonOPUSE - 16
+                If (MonOPUSE And B4) = B4 Then
+                    MonOPUSE = MonOPUSE - B4
                 End If
-                If (MonOPUSE And 32) = 32 Then
-                    MonOPUSE = MonOPUSE - 32
+                If (MonOPUSE And B5) = B5 Then
+                    MonOPUSE = MonOPUSE - B5
                 End If
                 setdata(5) = 0   '専用CT
                 setdata(17) = 0   '専用CT
