@@ -295,9 +295,8 @@ Module Hedar
         Dim K As Short
         Dim AdrNum As Short
         Dim lvliFiNum As Integer
-        Dim drive As String
+        Dim strCmdLine As String
         Dim FileName As String
-        Dim strDrive As String
         Dim strVer As String
         ' Every runtime error in Main jumps to EndError, whose Resume Next continues at the
         ' statement after the one that failed. So a bad number in a settings file, a short file or
@@ -334,9 +333,7 @@ Module Hedar
         End If
 
         ' コマンドラインを取り出す。
-        drive = Environment.CommandLine
-
-        J = Len(drive)
+        strCmdLine = Environment.CommandLine
 
         ' Finds the last ".exe" in the command line. K ends as its 1-based position, or stays 0
         ' when there is none. Example: for "C:\App\x.exe" "D:\a.sdf" the dot is the 10th
@@ -346,7 +343,7 @@ Module Hedar
         ' "" and no argument is used.
         Do
             ' .exeを検索する。
-            I = drive.IndexOf(".exe", I + 1)
+            I = strCmdLine.IndexOf(".exe", I + 1)
             If I = -1 Then
                 Exit Do
             End If
@@ -355,46 +352,42 @@ Module Hedar
             K = CShort(I)
         Loop
         ' 開始文字の手前までは切り落とす
-        drive = Mid(drive, K + 7)
+        strCmdLine = Mid(strCmdLine, K + 7)
 
-        strDrive = drive
-        If strDrive <> "" Then
-            strDrive = strDrive.Substring(1, 1)
-            strDrive = strDrive.ToUpper()
+        If strCmdLine <> "" Then
             ' The whole string is compared with "A" To "Z". A leading double quote sorts before
             ' "A", so it falls into Case Else and is removed. A string starting with a capital
             ' letter is kept as it is.
-            Select Case drive
+            Select Case strCmdLine
                 Case "A" To "Z"
                 Case Else
-                    drive = drive.Remove(0, 1)
+                    strCmdLine = strCmdLine.Remove(0, 1)
             End Select
 
-            lvliFiNum = drive.Length()
+            lvliFiNum = strCmdLine.Length()
 
-            lvliFiNum = CInt(Val(lvliFiNum.ToString))
             ' Strings longer than 4 characters lose their last character, which in the quoted form
             ' is the closing quote. Continuing the example, D:\a.sdf" becomes D:\a.sdf.
             If lvliFiNum > 4 Then
-                drive = Mid(drive, 1, lvliFiNum - 1)
+                strCmdLine = Mid(strCmdLine, 1, lvliFiNum - 1)
             End If
 
         End If
 
-        Static m_strLogFile As Object = drive
+        Dim strSetFile As String = strCmdLine
 
         ' 拡張子を取り出す。
         Dim lstrExtension As String = Nothing
         ' Anything of 6 characters or fewer counts as no argument. The extension is the last three
         ' characters, compared with "sdf".
-        If Len(drive) > 6 Then
-            lstrExtension = Mid(drive, Len(drive) - 2, 3)
+        If Len(strCmdLine) > 6 Then
+            lstrExtension = Mid(strCmdLine, Len(strCmdLine) - 2, 3)
         Else
-            drive = ""
+            strCmdLine = ""
         End If
         ' With no usable argument, the default inifile.sdf in the program folder is loaded. In
         ' that case lstrExtension is still Nothing, which VB compares as an empty string.
-        If drive = "" Or lstrExtension <> "sdf" Then
+        If strCmdLine = "" Or lstrExtension <> "sdf" Then
             FileName = Dir(DataFile2, FileAttribute.Normal)
             ' ファイルの存在のチェック
             If FileName <> "" Then
@@ -418,11 +411,11 @@ Module Hedar
             End If
 
         Else
-            FileName = Dir(m_strLogFile, FileAttribute.Normal)
+            FileName = Dir(strSetFile, FileAttribute.Normal)
             ' ファイルの存在のチェック
             If FileName <> "" Then
                 lvliFiNum = FreeFile()
-                FileOpen(lvliFiNum, m_strLogFile, OpenMode.Input)
+                FileOpen(lvliFiNum, strSetFile, OpenMode.Input)
                 For J = 1 To 40
                     Input(lvliFiNum, inifile_data(J))
                     setdata(J) = CShort(inifile_data(J))
