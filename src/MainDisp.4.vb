@@ -738,7 +738,7 @@ Partial Public Class MainDisp
 #Region "新規ファイルの作成"
     Private Sub Menu_Save_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Menu_Save.Click
 
-        Dim sfile As String
+        Dim sfile As Integer
         Dim dataNo As Short
         Dim stat As FileAttribute
 
@@ -821,7 +821,7 @@ Partial Public Class MainDisp
                             setdata(dataNo) = CType(rdata, Short)
                             ' Value 39 of the file is also the option word, so loading a file
                             ' changes which items ItemDisplay1 and ItemDisplay3 show.
-                            If dataNo = 39 Then
+                            If dataNo = Com_00A1 Then
                                 MonOPUSE = setdata(dataNo)
                             End If
                         Next
@@ -863,7 +863,7 @@ Partial Public Class MainDisp
         If ret = MsgBoxResult.Yes Then
             Beep()
             ' No data is sent here. The handler only stops Timer_Main, raises TypeChangeflg and
-            ' sets CommState to 7, the same state statecomchk sets.
+            ' sets CommState to DOALLREAD, the same state statecomchk sets.
             Timer_Main.Enabled = False
             TypeChangeflg = True
             CommState = DOALLREAD
