@@ -21,7 +21,6 @@ Public Class SettingDisp
     ''' </summary>
     Private Sub MyBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click, Cancel.Click
         '　OKボタン押下処理
-        Dim msg As String
         Dim i As Integer
         Dim j, k, l, myLen As Short
         Dim mySetVal As String
@@ -43,7 +42,7 @@ Public Class SettingDisp
                 ' 2. The entry passes only if DecimalPoint is 2, and it is then stored as 1234.
                 If (DecimalPoint <> 0) And (ManualSetFlg = False) Then
                     '　データ値の長さを取得する
-                    myLen = CShort(Val(oldStr.Length.ToString))
+                    myLen = oldStr.Length
                     '　データ値の長さなしの小数点を取得する
                     Do
                         '　小数点の位置を取得
@@ -54,7 +53,7 @@ Public Class SettingDisp
                         If j = -1 Then
                             '　小数点位置を取得できなかった、入力ミスと考える
                             If DispSetdata.Text.Contains(".") = False Then
-                                msg = CStr(MsgBox(My.Resources.msg025))
+                                MsgBox(My.Resources.msg025)
                                 Beep()
                                 ChangeData.Text = ""
                                 DispSetdata.Text = ""
@@ -92,7 +91,7 @@ Public Class SettingDisp
 
                     '　この入力項目は小数点ないが、入力してる場合
                     If DispSetdata.Text.Contains(".") = True Then
-                        msg = CStr(MsgBox(My.Resources.msg025))
+                        MsgBox(My.Resources.msg025)
                         Beep()
                         ChangeData.Text = ""
                         DispSetdata.Text = ""
@@ -107,7 +106,7 @@ Public Class SettingDisp
             Else    '２－Ａ
                 '　この入力項目は小数点ないが、入力してる場合
                 If DispSetdata.Text.Contains(".") = True Then
-                    msg = CStr(MsgBox(My.Resources.msg025))
+                    MsgBox(My.Resources.msg025)
                     Beep()
                     ChangeData.Text = ""
                     DispSetdata.Text = ""
@@ -124,7 +123,7 @@ Public Class SettingDisp
             If mySetVal = "" Then
                 ' This is also reached when no branch above assigned mySetVal, because VB compares
                 ' Nothing as equal to "".
-                msg = CStr(MsgBox(My.Resources.msg025))
+                MsgBox(My.Resources.msg025)
                 Beep()
                 DispSetdata.Focus()
                 DP = False
@@ -146,7 +145,7 @@ Public Class SettingDisp
                         Case Else
                             '　数字以外、文字列チェックエラー
                             '　システムのエラー表示
-                            msg = CStr(MsgBox(My.Resources.msg025))
+                            MsgBox(My.Resources.msg025)
                             Beep()
                             DispSetdata.Focus()
                             DP = False
@@ -280,12 +279,10 @@ Public Class SettingDisp
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        Dim tempStr As String
         If Mainasu = False Then
 
             ' A minus is accepted only as the first character, and only once per entry.
             If ChangeData.Text = "" Then
-                tempStr = ChangeData.Text
                 ChangeData.Text = "-"
                 DispSetdata.Text = ChangeData.Text
                 Mainasu = True
@@ -313,9 +310,8 @@ Public Class SettingDisp
 
     Private Sub Number_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click, Button1.Click
         Dim b As Button
-        Dim sMyStr, StrTemp As String
+        Dim sMyStr As String
 
-        StrTemp = ChangeData.Text
         ' The check runs before the digit is added, so an entry can reach 7 characters.
         If Len(DispSetdata.Text) <= 6 Then
             b = CType(sender, Button)
@@ -331,7 +327,6 @@ Public Class SettingDisp
 
     Private Sub DispSetdata_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DispSetdata.KeyPress
         ' KeyPressイベントハンドラ
-        Dim msg As String
         Dim mySetVal As String
         Dim i As Integer
         Dim myLen, l, k, j As Short
@@ -383,7 +378,7 @@ Public Class SettingDisp
                 If Setdecmflg = True Then
                     If (DecimalPoint <> 0) And (ManualSetFlg = False) Then
                         '　データの長さを取得する
-                        myLen = CShort(Val(oldStr.Length.ToString))
+                        myLen = oldStr.Length
                         '　データ値の長さなしの小数点を取得する
                         Do
                             '　小数点の位置を取得
@@ -395,7 +390,7 @@ Public Class SettingDisp
                                 '　小数点位置を取得できなかった場合の処理
                                 If (DispSetdata.Text.Contains(".") = False) And (ManualSetFlg = False) Then
                                     '　入力された文字列に小数点がなかった場合、入力ミスと考えられる
-                                    msg = CStr(MsgBox(My.Resources.msg025))
+                                    MsgBox(My.Resources.msg025)
                                     Beep()
                                     ChangeData.Text = ""
                                     DispSetdata.Text = ""
@@ -434,7 +429,7 @@ Public Class SettingDisp
                     ElseIf ManualSetFlg = False Then
                         '　この入力項目は小数点ないが、入力してる場合
                         If DispSetdata.Text.Contains(".") = True Then
-                            msg = CStr(MsgBox(My.Resources.msg025))
+                            MsgBox(My.Resources.msg025)
                             Beep()
                             ChangeData.Text = ""
                             DispSetdata.Text = ""
@@ -449,7 +444,7 @@ Public Class SettingDisp
                 Else
                     '　この入力項目は小数点ないが、入力してる場合
                     If DispSetdata.Text.Contains(".") = True Then
-                        msg = CStr(MsgBox(My.Resources.msg025))
+                        MsgBox(My.Resources.msg025)
                         Beep()
                         ChangeData.Text = ""
                         DispSetdata.Text = ""
@@ -464,7 +459,7 @@ Public Class SettingDisp
 
                 '　入力値があるかをチェックする
                 If mySetVal = "" Then
-                    msg = CStr(MsgBox(My.Resources.msg025))
+                    MsgBox(My.Resources.msg025)
                     Beep()
                     DispSetdata.Focus()
                     DP = False
@@ -484,7 +479,7 @@ Public Class SettingDisp
                             Case Else
                                 '　数字以外、文字列チェックエラー
                                 '　システムのエラー表示
-                                msg = CStr(MsgBox(My.Resources.msg025))
+                                MsgBox(My.Resources.msg025)
                                 Beep()
                                 DispSetdata.Focus()
                                 DP = False
