@@ -2,23 +2,19 @@ Public Class ManualSetting
     ''' <summary>
     ''' Also runs on Enter, so focus goes back to the text box whenever it is entered.
     ''' </summary>
-    Private Sub SettingDisp1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load, DispSetdata.Enter
+    Private Sub ManualSetting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load, DispSetdata.Enter
         DispSetdata.Select()
     End Sub
     'OKキャンセルボタン
     Private Sub MyBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK.Click, Cancel.Click
-        Dim a, b1 As String
+        Dim b1 As String
         Dim j As Integer
-        Dim ks As Short
-        Dim gbf_numeric1 As String        '数値入力のバックアップ
-        gbf_numeric1 = DispSetdata.Text
 
-        ks = -1
         If sender Is OK Then    'OK
             ' Any decimal point is rejected here, before the character check, so only whole
             ' numbers reach the limit checks.
             If DispSetdata.Text.Contains(".") Then
-                a = MsgBox(My.Resources.msg025)
+                MsgBox(My.Resources.msg025)
                 Beep()
                 ChangeData.Text = "" : DispSetdata.Text = ""
                 DispSetdata.Focus()
@@ -27,7 +23,7 @@ Public Class ManualSetting
             b1 = DispSetdata.Text
             ' An empty entry is refused but nothing is cleared, unlike the other rejections.
             If b1 = "" Then
-                a = MsgBox(My.Resources.msg025)
+                MsgBox(My.Resources.msg025)
                 Beep()
                 DispSetdata.Focus()
                 Exit Sub
@@ -46,9 +42,9 @@ Public Class ManualSetting
                         Case "9"
                         Case "."
                         Case "-"
-                            If j > 1 Then a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus() : Exit Sub
+                            If j > 1 Then MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus() : Exit Sub
                         Case Else
-                            a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus()
+                            MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus()
                             Exit Sub
                     End Select
                 Next j
@@ -85,12 +81,10 @@ Public Class ManualSetting
 
     '数字キーのクリックイベント処理
     Private Sub Number_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click
-        Dim gbf_numeric1 As String        '数値入力のバックアップ
         Dim btn_str As String           'ボタンの名称
         Dim number_str As String        '押されたボタンの数字
 
         '数字キーのクリックイベント処理を記述します
-        gbf_numeric1 = ChangeData.Text
         ' At most seven characters are built this way: a press at 6 characters makes 7, and at 7
         ' further presses are ignored.
         If Len(DispSetdata.Text) <= 6 Then           '最大文字数
@@ -108,29 +102,22 @@ Public Class ManualSetting
     End Sub
     'キースキャン　HOMEキー    
     Private Sub DispSetdata_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DispSetdata.KeyPress
-        Dim gbf_numeric1 As String        'テンキー入力のバックアップ
-        Dim a, b1 As String
+        Dim b1 As String
         Dim j As Integer
-        Dim ks As Short
-        Dim c, d As String
+        Dim c As String
 
-        gbf_numeric1 = DispSetdata.Text
-        ks = -1
-
-        c = "" : d = ""
         c = e.KeyChar             '2010/02/23
 
         Select Case e.KeyChar
             Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
                 'キーンの押された数値の文字になる
-                d = ChangeData.Text & c
-                ChangeData.Text = d
+                ChangeData.Text = ChangeData.Text & c
 
             ' Enter runs the same checks as the OK button and closes the dialog only when every
             ' check passes.
             Case Chr(13)           'CR
                 If DispSetdata.Text.Contains(".") Then
-                    a = MsgBox(My.Resources.msg025)
+                    MsgBox(My.Resources.msg025)
                     Beep()
                     ChangeData.Text = "" : DispSetdata.Text = ""
                     DispSetdata.Focus()
@@ -138,7 +125,7 @@ Public Class ManualSetting
                 End If
                 b1 = DispSetdata.Text
                 If b1 = "" Then
-                    a = MsgBox(My.Resources.msg025)
+                    MsgBox(My.Resources.msg025)
                     Beep()
                     DispSetdata.Focus()
                     Exit Sub
@@ -157,9 +144,9 @@ Public Class ManualSetting
                             Case "9"
                             Case "."
                             Case "-"
-                                If j > 1 Then a = MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus() : Exit Sub
+                                If j > 1 Then MsgBox(My.Resources.msg025) : Beep() : DispSetdata.Focus() : Exit Sub
                             Case Else
-                                a = MsgBox(My.Resources.msg025)
+                                MsgBox(My.Resources.msg025)
                                 Beep() : DispSetdata.Focus() : Exit Sub
                         End Select
                     Next j
@@ -204,12 +191,10 @@ Public Class ManualSetting
 
     'マイナスボタン
     Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        Dim a As String
         ' When Hedar.Mainasu is True the minus button has no effect.
         If Hedar.Mainasu = True Then Exit Sub
         ' A minus is only accepted as the first character, while nothing has been entered yet.
         If ChangeData.Text = "" Then
-            a = ChangeData.Text
             ChangeData.Text = "-"
             DispSetdata.Text = ChangeData.Text
         End If
