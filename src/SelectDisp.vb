@@ -133,7 +133,7 @@ Public Class SelectDisp
         If onlineflg = True Then
             ' The online path only resets the limits and rescales them. It never calls
             ' MainDisp.SelectDispItem.
-            CommState = &H8
+            CommState = DOSET
             Call Limitchk_sensor()            'デフォルトの高、低値をセット
             '============《Ｖ１０１Ｂ　レンジ設定処理　変更》========
             If setdata(5) = 0 Or setdata(5) = 1 Then '温度・ｚｉｒｃ

@@ -5,7 +5,7 @@ Public Class SelectDisp2
     ''' </summary>
     Dim OldChkNo As Short
 
-    Private Sub SelectDisp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SelectDisp2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Short
         Dim posi As Short
 
@@ -15,7 +15,7 @@ Public Class SelectDisp2
             Case 17   '入力方式1
                 ItemNo = 3
                 posi = 418
-                Lbl_Type.Text = Global.IXMETRA.My.Resources.Resources.btn017
+                Lbl_Type.Text = My.Resources.btn017
             Case 18   '調整条件
                 Select Case setdata(17)
                     Case 0
@@ -31,7 +31,7 @@ Public Class SelectDisp2
                         ItemNo = 8
                         posi = 43
                 End Select
-                Lbl_Type.Text = Global.IXMETRA.My.Resources.Resources.btn018
+                Lbl_Type.Text = My.Resources.btn018
             Case 19   '小数点桁数
                 Select Case setdata(17)
                     Case 0, 1
@@ -40,19 +40,19 @@ Public Class SelectDisp2
                         ItemNo = 3
                 End Select
                 posi = 195
-                Lbl_Type.Text = Global.IXMETRA.My.Resources.Resources.btn019
+                Lbl_Type.Text = My.Resources.btn019
             Case 24   '液晶表示項目
                 ItemNo = 8
                 posi = 422
-                Lbl_Type.Text = Global.IXMETRA.My.Resources.Resources.btn024
+                Lbl_Type.Text = My.Resources.btn024
             Case 25
                 ItemNo = 1
                 posi = 431
-                Lbl_Type.Text = Global.IXMETRA.My.Resources.Resources.btn025
+                Lbl_Type.Text = My.Resources.btn025
             Case 26
                 ItemNo = 1
                 posi = 433
-                Lbl_Type.Text = Global.IXMETRA.My.Resources.Resources.btn026
+                Lbl_Type.Text = My.Resources.btn026
         End Select
 
         ' The array holds 61 slots, so ItemNo must not exceed 60.

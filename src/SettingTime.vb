@@ -29,8 +29,7 @@ Public Class SettingTime
 
         ''誤り検知処理
         If (Text_Time1.Text = "") And (Text_Time2.Text = "") Then
-            Dim tempResult As String
-            tempResult = MsgBox(My.Resources.msg025)
+            MsgBox(My.Resources.msg025)
             Beep()
             Text_Time1.Focus()
             Exit Sub
