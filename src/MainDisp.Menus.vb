@@ -9,9 +9,9 @@ Partial Public Class MainDisp
         If Hedar.stanbyflg = False Then
             'オンラインでもstanbyにしたら可能
             If Hedar.Data_Clicklflg = True Then
-                MsgBox(My.Resources.Resources.msg069)
+                MsgBox(My.Resources.msg069)
             Else
-                MsgBox(My.Resources.Resources.msg070)
+                MsgBox(My.Resources.msg070)
 
             End If
 
@@ -20,7 +20,7 @@ Partial Public Class MainDisp
 
         End If
 
-        If MsgBox(My.Resources.Resources.msg073, vbYesNo + vbQuestion) = vbYes Then
+        If MsgBox(My.Resources.msg073, vbYesNo + vbQuestion) = vbYes Then
             Dim k As Integer
 
             If Hedar.onlineflg Then                              'オンラインなら通信を止めstandby Start
@@ -41,7 +41,7 @@ Partial Public Class MainDisp
                 Hedar.CommState = DOALLSET
 
             Else                                                 'オフライン
-                If MsgBox(My.Resources.Resources.msg074, vbYesNo + vbQuestion) = vbYes Then
+                If MsgBox(My.Resources.msg074, vbYesNo + vbQuestion) = vbYes Then
                     Beep()
 
                     Cmd_ONLINE.Enabled = False
@@ -79,17 +79,17 @@ Partial Public Class MainDisp
                     Hedar.STDComm.ComMsgCheck = True
                     Hedar.STDComm.PortOpen()
 
-                    Cmd_ONLINE.Text = My.Resources.Resources.msg021           'Ver1.0.0.2 20230502
-                    Lbl_ONLINE.Text = My.Resources.Resources.msg020
+                    Cmd_ONLINE.Text = My.Resources.msg021           'Ver1.0.0.2 20230502
+                    Lbl_ONLINE.Text = My.Resources.msg020
                     Lbl_ONLINE.BackColor = Color.Aqua
-                    Lbl_STANDBY.Text = My.Resources.Resources.msg022
+                    Lbl_STANDBY.Text = My.Resources.msg022
                     Lbl_STANDBY.BackColor = Color.Aqua
 
                     ' The comm menu stays disabled while this download runs, so the port settings
                     ' cannot change under it.
                     Menu_Comm.Enabled = False                            '追加 20210705
-                    ' Polling stays off here as on the online path; CommState 9 is set after it,
-                    ' in the same order.
+                    ' Polling stays off here as on the online path; CommState is set to DOALLSET
+                    ' after it, in the same order.
                     Timer_Main.Enabled = False
 
                     Hedar.CommState = DOALLSET
@@ -163,8 +163,6 @@ Partial Public Class MainDisp
     End Sub
     Private Sub Menu_Help2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Help2.Click       'Ver1.0.0.2 20230502
 
-        Dim CT1 As Control = New Control
-        CT1 = Nothing
         Dim culture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
 
         ' Only a culture whose name starts with "ja" gets the Japanese help; any other, including
@@ -175,7 +173,6 @@ Partial Public Class MainDisp
         Else
             Hedar.HelpPath = My.Application.Info.DirectoryPath & "\ALTALIX-SE001M_E.chm"
         End If
-        culture = Nothing
 
         'ヘルプファイル名を取得
         HelpProvider1.HelpNamespace = Hedar.HelpPath
