@@ -1,4 +1,4 @@
-''' <summary>File and Help menu jobs that need no controller.</summary>
+''' <summary>File and Help menu entries that need no controller.</summary>
 <TestFixture>
 Public Class MenuTests
     Inherits ProgramTest

@@ -1,4 +1,4 @@
-''' <summary>The jobs that talk to the controller stand-in through Hedar's state loop.</summary>
+''' <summary>Online work through Hedar's state loop, against the controller stand-in.</summary>
 <TestFixture>
 Public Class OnlineTests
     Inherits ProgramTest
